@@ -1,0 +1,4 @@
+Partial Class SliceIO_Main
+    Inherits System.Windows.Forms.Form
+
+End Class
