@@ -336,6 +336,149 @@ Partial Public Class RefreshDataExport
         Return item_List
     End Function
 
+    Private Function Global_NZ2FTS_60TD4_RWr_PDF(DeviceType As String, StartAdress As String, DataSize As Integer, Position As Integer) As String
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWr)
+        Dim item_List As String = "TC0_CH0 address=" + item_Word(0) + ";" +
+            "TC1_CH1 address=" + item_Word(1) + ";" +
+            "TC2_CH2 address=" + item_Word(2) + ";" +
+            "TC3_CH3 address=" + item_Word(3) + ";"
+        OffsetRWr = OffsetRWr + 4
+        Return item_List
+    End Function
+
+    Private Function Global_NZ2FTS_D62P2_RWr_PDF(DeviceType As String, StartAdress As String, DataSize As Integer, Position As Integer) As String
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWr)
+        Dim item_List As String = "I_Counter0_I_CounterValue address=" + item_Word(0) + ";" +
+            "I_Counter1_I_CounterValue address=" + item_Word(2) + ";"
+        OffsetRWr = OffsetRWr + 4
+        Dim item_Bit() As String = AddressCalculationBit(DeviceType, StartAdress, DataSize, OffsetRWr)
+        item_List = item_List + "I_Counter0_Status_System_Area1 address=" + item_Bit(0) + ";" +
+            "I_Counter0_Status_Comparison_Bit_Released address=" + item_Bit(1) + ";" +
+            "I_Counter0_Status_SW_Gate_Active address=" + item_Bit(2) + ";" +
+            "I_Counter0_Status_System_area2 address=" + item_Bit(3) + ";" +
+            "I_Counter0_Status_System_area3 address=" + item_Bit(4) + ";" +
+            "I_Counter0_Status_Internal_Gate_Active address=" + item_Bit(5) + ";" +
+            "I_Counter0_Status_Comparison_bit_active address=" + item_Bit(6) + ";" +
+            "I_Counter0_Status_I_Counter_direction_down address=" + item_Bit(7) + ";" +
+            "I_Counter0_Status_I_Counter_direction_up address=" + item_Bit(8) + ";" +
+            "I_Counter0_Status_Comparison_condition_met address=" + item_Bit(9) + ";" +
+            "I_Counter0_Status_End_value_reached address=" + item_Bit(10) + ";" +
+            "I_Counter0_Status_Overflow_performed address=" + item_Bit(11) + ";" +
+            "I_Counter0_Status_Underflow_performed address=" + item_Bit(12) + ";" +
+            "I_Counter0_Status_Zero_crossing_performed address=" + item_Bit(13) + ";" +
+            "I_Counter0_Status_System_area4 address=" + item_Bit(14) + ";" +
+            "I_Counter0_Status_System_area5 address=" + item_Bit(15) + ";" +
+            "I_Counter1_Status_System_Area1 address=" + item_Bit(16) + ";" +
+            "I_Counter1_Status_Comparison_Bit_Released address=" + item_Bit(17) + ";" +
+            "I_Counter1_Status_SW_Gate_Active address=" + item_Bit(18) + ";" +
+            "I_Counter1_Status_System_area2 address=" + item_Bit(19) + ";" +
+            "I_Counter1_Status_System_area3 address=" + item_Bit(20) + ";" +
+            "I_Counter1_Status_Internal_Gate_Active address=" + item_Bit(21) + ";" +
+            "I_Counter1_Status_Comparison_bit_active address=" + item_Bit(22) + ";" +
+            "I_Counter1_Status_I_Counter_direction_down address=" + item_Bit(23) + ";" +
+            "I_Counter1_Status_I_Counter_direction_up address=" + item_Bit(24) + ";" +
+            "I_Counter1_Status_Comparison_condition_met address=" + item_Bit(25) + ";" +
+            "I_Counter1_Status_End_value_reached address=" + item_Bit(26) + ";" +
+            "I_Counter1_Status_Overflow_performed address=" + item_Bit(27) + ";" +
+            "I_Counter1_Status_Underflow_performed address=" + item_Bit(28) + ";" +
+            "I_Counter1_Status_Zero_crossing_performed address=" + item_Bit(29) + ";" +
+            "I_Counter1_Status_System_area4 address=" + item_Bit(30) + ";" +
+            "I_Counter1_Status_System_area5 address=" + item_Bit(31) + ";"
+        OffsetRWr = OffsetRWr + 4
+        Return item_List
+    End Function
+
+    Private Function Global_NZ2FTS_D66D1_RWr_PDF(DeviceType As String, StartAdress As String, DataSize As Integer, Position As Integer) As String
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWr)
+        Dim item_List As String = "Encoder_Value address=" + item_Word(0) + ";" +
+            "Time_Stamp address=" + item_Word(2) + ";"
+        OffsetRWr = OffsetRWr + 4
+        Return item_List
+    End Function
+
+    Private Function Global_NZ2FT_C24_RWr_PDF(DeviceType As String, StartAdress As String, DataSize As Integer, Position As Integer) As String
+        Dim item_Bit() As String = AddressCalculationBit(DeviceType, StartAdress, DataSize, OffsetRWr)
+        Dim item_List As String = "Status_Diag_DataInReceiveBuffer address=" + item_Bit(0) + ";" +
+            "Status_diag_ReceiveBufferNearlyFull address=" + item_Bit(1) + ";" +
+            "Status_diag_SystemArea address=" + item_Bit(2) + ";" +
+            "Status_diag_RX_CNT address=" + item_Bit(3) + ";" +
+            "Status_diag_TX_CNT_ACK address=" + item_Bit(5) + ";" +
+            "Status_diag_STAT address=" + item_Bit(7) + ";" +
+            "Length_Diag_Data_LengthOfData address=" + item_Bit(8) + ";" +
+            "Length_Diag_Data_SystemArea address=" + item_Bit(12) + ";" +
+            "Length_Diag_Data_FrameError address=" + item_Bit(14) + ";" +
+            "Length_Diag_Data_RX_BufferOverflow address=" + item_Bit(15) + ";"
+        OffsetRWr = OffsetRWr + 1
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWr)
+        item_List = item_List + "Received_Data address=" + item_Word(0) + ";"
+        OffsetRWr = OffsetRWr + 7
+        Return item_List
+    End Function
+
+    Private Function Global_System_Area_HeadStation_RWw_PDF(DeviceType As String, StartAdress As String, DataSize As Integer) As String
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWw)
+        Dim item_List As String = "System_Area address=" + item_Word(0) + ";"
+        OffsetRWw = OffsetRWw + 4
+        Return item_List
+    End Function
+
+    Private Function Global_NZ2FTS_60DA4_RWw_PDF(DeviceType As String, StartAdress As String, DataSize As Integer, Position As Integer) As String
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWw)
+        Dim item_List As String = "AO0 address=" + item_Word(0) + ";" +
+            "AO1 address=" + item_Word(1) + ";" +
+            "AO2 address=" + item_Word(2) + ";" +
+            "AO3 address=" + item_Word(3) + ";"
+        OffsetRWw = OffsetRWw + 4
+        Return item_List
+    End Function
+
+    Private Function Global_NZ2FTS_D62P2_RWw_PDF(DeviceType As String, StartAdress As String, DataSize As Integer, Position As Integer) As String
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWw)
+        Dim item_List As String = "O_Counter0_Comparison_Value address=" + item_Word(0) + ";" +
+            "O_Counter1_Comparison_Value address=" + item_Word(2) + ";"
+        OffsetRWw = OffsetRWw + 4
+        Dim item_Bit() As String = AddressCalculationBit(DeviceType, StartAdress, DataSize, OffsetRWw)
+        item_List = item_List + "O_Counter0_Controlword_System_area1 address=" + item_Bit(0) + ";" +
+            "O_Counter0_Controlword_Release_comparison_bit address=" + item_Bit(1) + ";" +
+            "O_Counter0_Controlword_Set_SW_gate address=" + item_Bit(2) + ";" +
+            "O_Counter0_Controlword_System_area2 address=" + item_Bit(3) + ";" +
+            "O_Counter0_Controlword_Load_set_value address=" + item_Bit(5) + ";" +
+            "O_Counter0_Controlword_Reset_status_bits address=" + item_Bit(6) + ";" +
+            "O_Counter0_Controlword_System_area3 address=" + item_Bit(7) + ";" +
+            "O_Counter0_Controlword_Deactivate_comparison_bit address=" + item_Bit(9) + ";" +
+            "O_Counter0_Controlword_Reset_SW_gate address=" + item_Bit(10) + ";" +
+            "O_Counter0_Controlword_System_area4 address=" + item_Bit(11) + ";" +
+            "O_Counter1_Controlword_System_area1 address=" + item_Bit(16) + ";" +
+            "O_Counter1_Controlword_Release_comparison_bit address=" + item_Bit(17) + ";" +
+            "O_Counter1_Controlword_Set_SW_gate address=" + item_Bit(18) + ";" +
+            "O_Counter1_Controlword_System_area2 address=" + item_Bit(19) + ";" +
+            "O_Counter1_Controlword_Load_set_value address=" + item_Bit(21) + ";" +
+            "O_Counter1_Controlword_Reset_status_bits address=" + item_Bit(22) + ";" +
+            "O_Counter1_Controlword_System_area3 address=" + item_Bit(23) + ";" +
+            "O_Counter1_Controlword_Deactivate_comparison_bit address=" + item_Bit(25) + ";" +
+            "O_Counter1_Controlword_Reset_SW_gate address=" + item_Bit(26) + ";" +
+            "O_Counter1_Controlword_System_area4 address=" + item_Bit(27) + ";"
+        OffsetRWw = OffsetRWw + 4
+        Return item_List
+    End Function
+
+    Private Function Global_NZ2FT_C24_RWw_PDF(DeviceType As String, StartAdress As String, DataSize As Integer, Position As Integer) As String
+        Dim item_Bit() As String = AddressCalculationBit(DeviceType, StartAdress, DataSize, OffsetRWw)
+        Dim item_List As String = "Status_Diag_RXBUF_FLUSH address=" + item_Bit(0) + ";" +
+            "Status_Diag_TXBUF_FLUSH address=" + item_Bit(1) + ";" +
+            "Status_Diag_TX_HWBUFFER address=" + item_Bit(2) + ";" +
+            "Status_Diag_TX_CNT address=" + item_Bit(3) + ";" +
+            "Status_Diag_RX_CNT_ACK address=" + item_Bit(5) + ";" +
+            "Status_Diag_STATRES address=" + item_Bit(7) + ";" +
+            "Length_TX_Byte_CNT address=" + item_Bit(8) + ";" +
+            "Length_SystemArea address=" + item_Bit(12) + ";"
+        OffsetRWw = OffsetRWw + 1
+        Dim item_Word() As String = AddressCalculationWord(DeviceType, StartAdress, DataSize, OffsetRWw)
+        item_List = item_List + "Transmission_Data address=" + item_Word(0) + ";"
+        OffsetRWw = OffsetRWw + 7
+        Return item_List
+    End Function
+
 #End Region
 
 End Class

@@ -118,6 +118,7 @@ Partial Public Class SliceIO_Main
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        PdfSharp.Fonts.GlobalFontSettings.FontResolver = DejaVuFontResolver.Instance
     End Sub
 
     ''' <summary>

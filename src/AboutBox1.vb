@@ -1,0 +1,17 @@
+Public NotInheritable Class AboutBox1
+
+    ''' <summary>
+    ''' Shows the title, version and copyright that the build writes into the assembly.
+    ''' </summary>
+    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = "About " & My.Application.Info.Title
+        Me.LabelProductName.Text = My.Application.Info.Title
+        Me.LabelVersion.Text = "Version " & My.Application.Info.Version.ToString
+        Me.LabelCopyright.Text = My.Application.Info.Copyright
+    End Sub
+
+    Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
+        Me.Close()
+    End Sub
+
+End Class
