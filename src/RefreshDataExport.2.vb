@@ -265,4 +265,14 @@ Partial Public Class RefreshDataExport
         RWwHexaLabel.Text = "-  " + RWw
     End Sub
 
+    ''' <summary>
+    ''' The designer fills these boxes one after another, so the end labels are recomputed only
+    ''' once all four hold hex text; an empty or non-hex box leaves the labels as they were.
+    ''' </summary>
+    Private Sub Link_StartAdress_TextChanged(sender As Object, e As EventArgs) Handles RX_StartAdress.TextChanged, RY_StartAdress.TextChanged, RWr_StartAdress.TextChanged, RWw_StartAdress.TextChanged
+        If IsHex(RX_StartAdress.Text) And IsHex(RY_StartAdress.Text) And IsHex(RWr_StartAdress.Text) And IsHex(RWw_StartAdress.Text) Then
+            CCLinkCalculation()
+        End If
+    End Sub
+
 End Class

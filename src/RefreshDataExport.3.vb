@@ -66,7 +66,7 @@ Partial Public Class RefreshDataExport
         ' is nonzero (64 gives 32). A zero size gives -31.
         Dim LineRx As String
         'Création de la ligne
-        Dim FinalAddrss_RX As String = FinalAddressCalculationBit(RxDeviceType.Text, RX_StartAdress.Text, 0, Memory_Size_Rx + 1 - 32)
+        Dim FinalAddrss_RX As String = FinalAddressCalculationBit(RxDeviceType.Text, RxStartAddress.Text, 0, Memory_Size_Rx + 1 - 32)
         ' Columns: area name, size - 1, link start, link end, empty column, "Specify Device",
         ' device type, size - 1, device start, final device address.
         LineRx = "RX" + vbTab + CStr(Memory_Size_Rx) + vbTab +
@@ -77,14 +77,14 @@ Partial Public Class RefreshDataExport
         'Calcule les adresse de fin
         Dim LineRy As String
         'Création de la ligne
-        Dim FinalAddrss_RY As String = FinalAddressCalculationBit(RyDeviceType.Text, RY_StartAdress.Text, 0, Memory_Size_Ry + 1 - 32)
+        Dim FinalAddrss_RY As String = FinalAddressCalculationBit(RyDeviceType.Text, RyStartAddress.Text, 0, Memory_Size_Ry + 1 - 32)
         LineRy = "RY" + vbTab + CStr(Memory_Size_Ry) + vbTab +
             RY_StartAdress.Text + vbTab + Ry + vbTab + vbTab + "Specify Device" + vbTab +
         RyDeviceType.Text + vbTab + CStr(Memory_Size_Ry) + vbTab + RyStartAddress.Text + vbTab + FinalAddrss_RY
 
 
         'Calulation address & Bit for Specify part
-        Dim FinalAddrss_RWr As String = FinalAddressCalculationBit(RWrDeviceType.Text, RWr_StartAdress.Text, 0, Memory_Size_RWr + 1 - 32)
+        Dim FinalAddrss_RWr As String = FinalAddressCalculationBit(RWrDeviceType.Text, RWrStartAddress.Text, 0, Memory_Size_RWr + 1 - 32)
 
         'Calcule les adresse de fin
         Dim LineRWr As String
@@ -95,7 +95,7 @@ Partial Public Class RefreshDataExport
 
 
         'Calulation address & Bit for Specify part
-        Dim FinalAddrss_RWw As String = FinalAddressCalculationBit(RWwDeviceType.Text, RWw_StartAdress.Text, 0, Memory_Size_RWw + 1 - 32)
+        Dim FinalAddrss_RWw As String = FinalAddressCalculationBit(RWwDeviceType.Text, RWwStartAddress.Text, 0, Memory_Size_RWw + 1 - 32)
 
         'Calcule les adresse de fin
         Dim LineRWw As String
@@ -111,6 +111,10 @@ Partial Public Class RefreshDataExport
         LineRWw
         My.Computer.Clipboard.SetText(CopyPastText)
     End Function
+
+    Private Sub BP_CopyPast_Click(sender As Object, e As EventArgs) Handles BP_CopyPast.Click
+        CopyPast()
+    End Sub
     '-----------------
     Private Function IsOctal(Expression As String) As Boolean
         ' A value counts as octal when Double.TryParse accepts it and it contains neither 8 nor 9.
@@ -215,7 +219,7 @@ L0:
 
         If Global_Label_Name.Text.IndexOf(" ") <> -1 Then
             Global_Label_Name.BackColor = Color.Yellow
-            MessageBox.Show("Global Label Groupe Name can't use space character !", "Global Label Groupe Name Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("Global Label Name can't use space character !", "Global Label Name Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Check = False
         End If
 

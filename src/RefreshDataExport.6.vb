@@ -344,7 +344,7 @@ Partial Public Class RefreshDataExport
                                                      <derived name=""NZ2FT_C24_Process_Data_RWw""/>
                                                  </type>
                                                  <addData>
-                                                     <data name="" http://www.mitsubishielectric.com/xml/variableLineNumber"" handleUnknown=""implementation"">
+                                                     <data name=""http://www.mitsubishielectric.com/xml/variableLineNumber"" handleUnknown=""implementation"">
                                                          <variableLineNumber number=""" & PositionGXworks & """/>
                                                      </data>
                                                  </addData>

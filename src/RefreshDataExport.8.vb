@@ -464,6 +464,10 @@ Partial Public Class RefreshDataExport
         RWwStartAddress.BackColor = Color.White
     End Sub
 
+    Private Sub VariableLineNumber_Text_TextChanged(sender As Object, e As EventArgs) Handles VariableLineNumber_Text.TextChanged
+        VariableLineNumber_Text.BackColor = Color.White
+    End Sub
+
     ''' <summary>
     ''' Export can only be started while a label name is entered. A name made only of spaces still
     ''' counts as entered.

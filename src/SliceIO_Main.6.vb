@@ -587,7 +587,7 @@ ErrorHandler:
                 Module_Selected = NZ2FTS4_4T
 
             Case "NZ2FTS2-8T"
-                Module_Selected = NZ2FTS2_8TE
+                Module_Selected = NZ2FTS2_8T
 
             Case "NZ2FTS1-16T"
                 Module_Selected = NZ2FTS1_16T
