@@ -196,12 +196,13 @@ Module Harness
         Dim content = System.Text.Encoding.ASCII.GetString(page.Contents.CreateSingleContent().Stream.UnfilteredValue)
         Dim font = ""
         Dim result As New System.Text.StringBuilder
-        For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(content, "(/\w+) [\d.]+ Tf|<(\w*)> Tj")
+        For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(content, "(/\w+) [\d.]+ Tf|<([\w\s]*)> Tj")
             If m.Groups(1).Success Then
                 font = m.Groups(1).Value
             Else
-                For i = 0 To m.Groups(2).Value.Length - 4 Step 4
-                    result.Append(maps(font)(m.Groups(2).Value.Substring(i, 4)))
+                Dim glyphs = System.Text.RegularExpressions.Regex.Replace(m.Groups(2).Value, "\s", "")
+                For i = 0 To glyphs.Length - 4 Step 4
+                    result.Append(maps(font)(glyphs.Substring(i, 4)))
                 Next
                 result.AppendLine()
             End If
