@@ -29,12 +29,11 @@ Public Class PdfExportTests
     Sub TheDeviceListGivesTheAddressesOfTheXmlExport()
         Dim main = StartMainWindow()
         Add(main, "NZ2FT-GN", "NZ2FTS-60TD4", "NZ2FTS-D62P2", "NZ2FTS-D66D1", "NZ2FT-C24", "NZ2FTS-60DA4", "NZ2FTS-60TD4")
-        Dim dialog = DefaultForm("RefreshDataExport")
-        dialog.Show()
+        Dim dialog = CCLinkDialogTests.OpenDialog()
         CType(Member(dialog, "ExportDeviceList_PDF"), CheckBox).Checked = True
-        CType(Member(dialog, "RWrDeviceType"), Control).Text = "D"
-        CType(Member(dialog, "RWrStartAddress"), Control).Text = "200"
-        CType(Member(dialog, "RWwStartAddress"), Control).Text = "100"
+        CCLinkDialogTests.Type(dialog, "RWrDeviceType", "D")
+        CCLinkDialogTests.Type(dialog, "RWrStartAddress", "200")
+        CCLinkDialogTests.Type(dialog, "RWwStartAddress", "100")
         Dim xml = NewFile("station.xml")
         Dim pdf = NewFile("devices.pdf")
         Dim said = Answer(Sub() Click(dialog, "BP_Export_Click"), xml, DialogResult.OK, pdf)
