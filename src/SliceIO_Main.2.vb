@@ -57,8 +57,8 @@ Partial Public Class SliceIO_Main
         ' station.
         Total_Module_Mounted.Text = "Total Of Module(s) Mounted : 0"
         Compteur_Module = 0
-        ' Emplacement_Module_X returns to its starting value of 220 along with the counter.
-        Emplacement_Module_X = 220
+        ' Emplacement_Module_X returns to the head picture's right edge along with the counter.
+        Emplacement_Module_X = PictureBoxHeader.Location.X + PictureBoxHeader.Width
         LabelHeader.Text = ""
 
         ' NotSortable stops a header click from reordering the rows, so rows stay in the order

@@ -83,7 +83,7 @@ ErrorHandler:
             Input_Consumption_message.Text = "Input Consumption : No Error"
             Output_Consumption_message.Text = "Output Consumption : No Error"
             Compteur_Module = 0
-            Emplacement_Module_X = 220 ' Récupération de la largeur de l'image
+            Emplacement_Module_X = PictureBoxHeader.Location.X + PictureBoxHeader.Width ' Bord droit de l'image de tête
 
             LabelHeader.Text = ""
             Input_Size_Network.Visible = False
@@ -401,7 +401,7 @@ ErrorHandler:
             Input_Consumption_message.Text = "Input Consumption : No Error"
             Output_Consumption_message.Text = "Output Consumption : No Error"
             Compteur_Module = 0
-            Emplacement_Module_X = 220 ' Récupération de la largeur de l'image
+            Emplacement_Module_X = PictureBoxHeader.Location.X + PictureBoxHeader.Width ' Bord droit de l'image de tête
 
             LabelHeader.Text = ""
             Input_Size_Network.Visible = False

@@ -29,6 +29,7 @@ Public Class ConfigurationFileTests
         Assert.Equal("Total Of Module(s) Mounted : 3", TextOf(main, "Total_Module_Mounted"))
         Dim strip As PictureBox() = Member(main, "grille")
         Assert.StartsWith("Module Name : NZ2FTS4-4TE", CStr(strip(3).Tag))
+        Assert.Equal(HeadRightEdge(main), strip(0).Location.X)
         Assert.Equal(4, main.Controls.OfType(Of PictureBox).Count(Function(p) strip.Contains(p)))
         Assert.DoesNotContain("downloadFile", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name))
     End Sub
@@ -69,7 +70,7 @@ Public Class ConfigurationFileTests
         Assert.Equal("Length (mm) : 0 mm", TextOf(main, "Length_Txt"))
 
         Add(main, "NZ2FT-PN", "NZ2FTS3-8D")
-        Assert.Equal(220, strip(0).Location.X)
+        Assert.Equal(HeadRightEdge(main), strip(0).Location.X)
         Assert.Equal(2, Grid(main).Rows.Count)
     End Sub
 

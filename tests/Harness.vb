@@ -104,6 +104,12 @@ Module Harness
         Return New DragEventArgs(New DataObject("System.Windows.Forms.ListViewItem", item.Index), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
     End Function
 
+    ''' <summary>The head picture's right edge, where the row of slice pictures starts.</summary>
+    Function HeadRightEdge(main As SliceIO_Main) As Integer
+        Dim header As PictureBox = Member(main, "PictureBoxHeader")
+        Return header.Location.X + header.Width
+    End Function
+
     Function Catalogue(main As SliceIO_Main, name As String) As ListViewItem
         Dim list As ListView = Member(main, "ListView1")
         Return list.Items.Cast(Of ListViewItem).First(Function(i) i.Text.Split(Chr(13))(0) = name)

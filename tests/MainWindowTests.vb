@@ -69,7 +69,7 @@ Public Class MainWindowTests
         Add(main, "NZ2FT-BT", "NZ2FTS4-4DE")
         Dim strip As PictureBox() = Member(main, "grille")
         Assert.Contains(strip(0), main.Controls.Cast(Of Control))
-        Assert.Equal(220, strip(0).Location.X)
+        Assert.Equal(HeadRightEdge(main), strip(0).Location.X)
         Assert.StartsWith("Module Name : NZ2FTS4-4DE", CStr(strip(0).Tag))
         Assert.Equal("473224;NZ2FTS4-4DE;760;0;True", RowText(Grid(main), 1, 0, 1, 3, 4, 5))
         Assert.Equal({"ZONE 1;845;0"}, ZoneText(main))
@@ -193,7 +193,7 @@ Public Class MainWindowTests
         Assert.Equal({"NZ2FT-BT", "NZ2FTS4-4DE", "NZ2FTS4-4TE"}, Grid(main).Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
         Assert.StartsWith("Module Name : NZ2FTS4-4TE", CStr(strip(1).Tag))
         Assert.DoesNotContain(last, main.Controls.Cast(Of Control))
-        Assert.Equal(260, Member(main, "Emplacement_Module_X"))
+        Assert.Equal(HeadRightEdge(main) + 40, Member(main, "Emplacement_Module_X"))
         Assert.Equal({"ZONE 1;845;2760"}, ZoneText(main))
         Assert.False(buttons(0).Visible)
     End Sub
