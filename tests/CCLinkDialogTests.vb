@@ -21,10 +21,6 @@ Public Class CCLinkDialogTests
         Return Answer(Sub() Click(dialog, "BP_Export_Click"), path)
     End Function
 
-    Shared Function ReadXml(path As String) As String
-        Return IO.File.ReadAllText(path)
-    End Function
-
     <Fact>
     Sub TheMenuOpensTheDialogWithTheEndAddressesOfTheStationsSizes()
         Dim main = StartMainWindow()
@@ -101,7 +97,7 @@ Public Class CCLinkDialogTests
         Dim said = Export(dialog, path)
         Assert.Contains("XML File saved !", said.Last())
         Assert.False(dialog.Visible)
-        Dim xml = ReadXml(path)
+        Dim xml = IO.File.ReadAllText(path)
         Assert.Contains("<dataType name=""Line_A"">", xml)
         For Each expected In {"<globalVars name=""Global_NZ2FT"">", "<variable name=""Station1"">","<variable name=""NZ2FTS4_4DE_Pos1_Data"">", "<variable name=""NZ2FTS4_4TE_Pos2_Data"">", "<variable name=""NZ2FTS_60AD4_Pos3_Data"">",
                           "<variable name=""NZ2FTS_60DA4_Pos4_Data"">", "<derived name=""Status_Word2_RWr_CCLINK"" />",
@@ -126,7 +122,7 @@ Public Class CCLinkDialogTests
         Type(dialog, "VariableLineNumber_Text", "3")
         Dim path = NewFile("gn.xml")
         Export(dialog, path)
-        Dim xml = ReadXml(path)
+        Dim xml = IO.File.ReadAllText(path)
         For Each expected In {"<variable name=""NZ2FT_C24_Pos2_DataRead"">", "<variable name=""NZ2FT_C24_Pos2_DataWrite"">",
                           "<member name=""Diagnostic_Alarm_Event_Notify"" address=""M100"" />", "<member name=""DI0"" address=""M116"" />",
                           "<member name=""Communication_Speed_Setting_Status"" address=""D203.4"" />",

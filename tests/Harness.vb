@@ -13,7 +13,7 @@ Module Harness
     ''' </summary>
     Function StartMainWindow() As SliceIO_Main
         Dim program As Assembly = GetType(SliceIO_Main).Assembly
-        Dim forms As Object = program.GetType("SliceIO.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim forms As Object = MyForms()
         For Each name In {"RefreshDataExport", "SliceIO_Main"}
             forms.GetType().GetProperty(name).SetValue(forms, Nothing)
         Next
@@ -24,9 +24,14 @@ Module Harness
         Return main
     End Function
 
+    ''' <summary>My.Forms, which holds the program's default instances.</summary>
+    Function MyForms() As Object
+        Return GetType(SliceIO_Main).Assembly.GetType("SliceIO.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+    End Function
+
     ''' <summary>A default instance of the program, as the program's own code reaches it.</summary>
     Function DefaultForm(name As String) As Form
-        Dim forms As Object = GetType(SliceIO_Main).Assembly.GetType("SliceIO.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim forms As Object = MyForms()
         Return forms.GetType().GetProperty(name).GetValue(forms)
     End Function
 
