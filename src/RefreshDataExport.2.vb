@@ -118,9 +118,8 @@ Partial Public Class RefreshDataExport
 
         ' Device types not listed in the cases below return this empty string.
         FinalAddressCalculationBit = ""
-        ' "/" yields a Double that is rounded to even when stored in the Integer, so 24 data give
-        ' 2 blocks and 40 data give 2 as well.
-        NbrPlc = Nbr_Donnees / 16
+        ' A started block counts whole, so 24 data give 2 blocks and 40 data give 3.
+        NbrPlc = (Nbr_Donnees + 15) \ 16
         NbBit_FX5 = NbrPlc
         If NbrPlc < 0 Then
             NbrPlc = 0
@@ -142,7 +141,7 @@ Partial Public Class RefreshDataExport
                 If FX5Calculation.Checked Then
                     ' Each pass covers 8 values (k 0 to 7) and then raises the base by 10, so from
                     ' a start of 0 the numbers run 0–7, then 10–17, never ending in 8 or 9.
-                    For j = 0 To NbBit_FX5
+                    For j = 0 To NbBit_FX5 - 1
                         For k = 0 To NbBit_MOD16
                             ' Address_base10 is a String, so + with integers adds numerically
                             ' rather than concatenating, and the result is decimal text, not hex.
@@ -153,23 +152,23 @@ Partial Public Class RefreshDataExport
                         Address_base10 = Address_base10 + &HA
                     Next
                 Else
-                    For j = 0 To NbrPlc
+                    For j = 0 To NbrPlc - 1
                         For k = 0 To 15
                             ' The start text is read as hex through the "&H" prefix, so it must
                             ' hold only hex digits; empty text makes CInt throw.
                             FinalAddressCalculationBit = Hex(CInt("&H" + Address_base10) + k + AdressOffset)
                             I = I + 1
                         Next
-                        Address_base10 = Hex(CInt("&H" + DeviceStartAdress.ToString) + &H10)
+                        Address_base10 = Hex(CInt("&H" + Address_base10) + &H10)
                     Next
                 End If
             Case "B"
-                For j = 0 To NbrPlc
+                For j = 0 To NbrPlc - 1
                     For k = 0 To 15
                         FinalAddressCalculationBit = Hex(CInt("&H" + Address_base10) + k + AdressOffset)
                         I = I + 1
                     Next
-                    Address_base10 = Hex(CInt("&H" + DeviceStartAdress.ToString) + &H10)
+                    Address_base10 = Hex(CInt("&H" + Address_base10) + &H10)
                 Next
             Case "M", "L"
                 For j = 0 To Nbr_Donnees - 1
@@ -179,7 +178,7 @@ Partial Public Class RefreshDataExport
                 Next
 
             Case "D", "R", "ZR", "RD"
-                For j = 0 To NbrPlc
+                For j = 0 To NbrPlc - 1
                     For k = 0 To 15
                         ' "+" binds tighter than "&", so word and offset are added before the bit
                         ' is appended as one hex digit 0–F.
@@ -190,13 +189,13 @@ Partial Public Class RefreshDataExport
                 Next
 
             Case "W"
-                For j = 0 To NbrPlc
+                For j = 0 To NbrPlc - 1
                     For k = 0 To 15
                         ' Unlike the D/R group, the word number here is added and shown in hex.
                         FinalAddressCalculationBit = Hex(CInt("&H" + Address_base10) + AdressOffset) + "." + Hex(k)
                         I = I + 1
                     Next
-                    Address_base10 = Hex(CInt("&H" + DeviceStartAdress.ToString) + &H1)
+                    Address_base10 = Hex(CInt("&H" + Address_base10) + &H1)
                 Next
         End Select
 

@@ -62,11 +62,11 @@ Partial Public Class RefreshDataExport
         RWw = RWw & Hex(Memory_Size_RWw + CInt("&H" + RWw_StartAdress.Text))
 
 
-        ' The last argument to FinalAddressCalculationBit is the area size minus 32 when the size
-        ' is nonzero (64 gives 32). A zero size gives -31.
+        ' FinalAddressCalculationBit gets the area size as its number of points (size - 1 + 1), so
+        ' its result is the last device address of the area.
         Dim LineRx As String
         'Création de la ligne
-        Dim FinalAddrss_RX As String = FinalAddressCalculationBit(RxDeviceType.Text, RxStartAddress.Text, 0, Memory_Size_Rx + 1 - 32)
+        Dim FinalAddrss_RX As String = FinalAddressCalculationBit(RxDeviceType.Text, RxStartAddress.Text, Memory_Size_Rx + 1, 0)
         ' Columns: area name, size - 1, link start, link end, empty column, "Specify Device",
         ' device type, size - 1, device start, final device address.
         LineRx = "RX" + vbTab + CStr(Memory_Size_Rx) + vbTab +
@@ -77,14 +77,14 @@ Partial Public Class RefreshDataExport
         'Calcule les adresse de fin
         Dim LineRy As String
         'Création de la ligne
-        Dim FinalAddrss_RY As String = FinalAddressCalculationBit(RyDeviceType.Text, RyStartAddress.Text, 0, Memory_Size_Ry + 1 - 32)
+        Dim FinalAddrss_RY As String = FinalAddressCalculationBit(RyDeviceType.Text, RyStartAddress.Text, Memory_Size_Ry + 1, 0)
         LineRy = "RY" + vbTab + CStr(Memory_Size_Ry) + vbTab +
             RY_StartAdress.Text + vbTab + Ry + vbTab + vbTab + "Specify Device" + vbTab +
         RyDeviceType.Text + vbTab + CStr(Memory_Size_Ry) + vbTab + RyStartAddress.Text + vbTab + FinalAddrss_RY
 
 
         'Calulation address & Bit for Specify part
-        Dim FinalAddrss_RWr As String = FinalAddressCalculationBit(RWrDeviceType.Text, RWrStartAddress.Text, 0, Memory_Size_RWr + 1 - 32)
+        Dim FinalAddrss_RWr As String = FinalAddressCalculationBit(RWrDeviceType.Text, RWrStartAddress.Text, Memory_Size_RWr + 1, 0)
 
         'Calcule les adresse de fin
         Dim LineRWr As String
@@ -95,7 +95,7 @@ Partial Public Class RefreshDataExport
 
 
         'Calulation address & Bit for Specify part
-        Dim FinalAddrss_RWw As String = FinalAddressCalculationBit(RWwDeviceType.Text, RWwStartAddress.Text, 0, Memory_Size_RWw + 1 - 32)
+        Dim FinalAddrss_RWw As String = FinalAddressCalculationBit(RWwDeviceType.Text, RWwStartAddress.Text, Memory_Size_RWw + 1, 0)
 
         'Calcule les adresse de fin
         Dim LineRWw As String
@@ -117,10 +117,10 @@ Partial Public Class RefreshDataExport
     End Sub
     '-----------------
     Private Function IsOctal(Expression As String) As Boolean
-        ' A value counts as octal when Double.TryParse accepts it and it contains neither 8 nor 9.
-        ' For example, "17" passes and "18" fails.
+        ' A value counts as octal when it is made of digits only (no sign, point, exponent or
+        ' space) and contains neither 8 nor 9. For example, "17" passes and "18" or "-17" fail.
         Dim D As Double
-        If Double.TryParse(Expression, D) Then
+        If Double.TryParse(Expression, Globalization.NumberStyles.None, Nothing, D) Then
             If (Expression.IndexOf("8") <> -1) Or (Expression.IndexOf("9") <> -1) Then
                 IsOctal = False
             Else
@@ -137,7 +137,7 @@ Partial Public Class RefreshDataExport
         ' overflow.
         On Error GoTo L0
         ' Vérifie si c'est un nombre hexadécimal en essayant de le convertir en Long
-        If Strings.Left(Expression, 1) = "&" Then Expression = Strings.Left(Expression, Len(Expression) - 1)
+        If Strings.Right(Expression, 1) = "&" Then Expression = Strings.Left(Expression, Len(Expression) - 1)
         ' Option Compare Text already makes "=" ignore case, so "&h" and "&H" prefixes both take
         ' this branch and are converted as written.
         If LCase(Strings.Left(Expression, 2)) = "&h" Then
@@ -191,10 +191,9 @@ L0:
         'Check if no space is present in label name
         Dim Check As Boolean = True
 
-        ' The Rx flag starts True, so an Rx device type outside the listed cases passes. The Ry,
-        ' RWr and RWw flags start False, so an unlisted type for those areas blocks the export
+        ' The four flags start False, so an unlisted device type for any area blocks the export
         ' without any message.
-        Dim FinalAddrss_CellD_Valid As Boolean = True
+        Dim FinalAddrss_CellD_Valid As Boolean = False
         Dim FinalAddrss_CellE_Valid As Boolean = False
 
         Dim FinalAddrss_CellH_Valid As Boolean = False
@@ -283,6 +282,12 @@ L0:
                         MessageBox.Show("Ry Area must be Octal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 End If
+            Case "B", "W"
+                FinalAddrss_CellE_Valid = IsHex(RyStartAddress.Text)
+                If FinalAddrss_CellE_Valid = False Then
+                    RyStartAddress.BackColor = Color.Yellow
+                    MessageBox.Show("Ry Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             Case "M", "L", "D", "R", "ZR", "RD"
                 FinalAddrss_CellE_Valid = IsDec(RyStartAddress.Text)
                 If FinalAddrss_CellE_Valid = False Then
@@ -332,13 +337,14 @@ L0:
             ' needs Rx on X and Ry on Y; any other device type stops here with no message.
             If FX5Calculation.Checked = False OrElse (FinalAddrss_CellH_Valid = True And FinalAddrss_CellI_Valid = True) Then
 
-                ' From here on, every runtime error lands at L0 and is reported as a line-number
-                ' error. That includes errors raised while writing the XML or the PDF.
+                ' Only the line number conversion below is reported as a line-number error.
                 On Error GoTo L0
                 Dim VariableLineNumberInt As Integer
                 ' Implicit String-to-Integer conversion. Non-numeric text raises an error and goes
                 ' to L0.
                 VariableLineNumberInt = VariableLineNumber_Text.Text
+                ' An error while writing the XML or the PDF, such as a locked file, is shown as it is.
+                On Error GoTo L1
 
                 'Init variable
                 OffsetRx = 0
@@ -368,6 +374,9 @@ L0:
 L0:
                 VariableLineNumber_Text.BackColor = Color.Yellow
                 MessageBox.Show("Label Line Number must be Decimal", "Label Line Number Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+L1:
+                MessageBox.Show(Err.Description, "Export Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
     End Sub

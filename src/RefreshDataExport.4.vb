@@ -12,7 +12,7 @@ Partial Public Class RefreshDataExport
     Private Sub CCLink_XML_Export()
         ' Cette routine va exporter au format XML les variables
         ' NZ2FT-BT pour GX-Work3 (pour le moment) => le but est de faire un import global des variables
-        Dim RxMappingOK As Boolean = True
+        Dim RxMappingOK As Boolean = False
         Dim RyMappingOK As Boolean = False
         Dim RxOctal As Boolean = False
         Dim RyOctal As Boolean = False
@@ -102,6 +102,12 @@ Partial Public Class RefreshDataExport
                         MessageBox.Show("Ry Area must be Octal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 End If
+            Case "B", "W"
+                RyMappingOK = IsHex(RyStartAddress.Text)
+                If Not RyMappingOK Then
+                    RyStartAddress.BackColor = Color.Yellow
+                    MessageBox.Show("Ry Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             Case "M", "L", "D", "R", "ZR", "RD"
                 RyMappingOK = IsDec(RyStartAddress.Text)
                 If Not RyMappingOK Then
@@ -152,12 +158,13 @@ Partial Public Class RefreshDataExport
         If (FX5Calculation.Checked = True) AndAlso ((Not RxOctal) Or (Not RyOctal)) Then Return
 
 
-        ' This handler stays active for the rest of the routine. An error raised while writing the
-        ' XML or the PDF also lands on the Line Number message.
+        ' Only the Line Number conversion lands on the Line Number message.
         On Error GoTo ErrorVariableLineNumber_Text
         ' An empty or non-numeric Line Number makes CInt raise, which jumps to the handler without
         ' opening the save dialog.
         LineNumber = CInt(VariableLineNumber_Text.Text)
+        ' An error raised while writing the XML or the PDF, such as a locked file, is shown as it is.
+        On Error GoTo ErrorExport
 
         ' Offsets are reset on every export so values left by an earlier run don't carry into this
         ' file.
@@ -187,6 +194,10 @@ Partial Public Class RefreshDataExport
 ErrorVariableLineNumber_Text:
         VariableLineNumber_Text.BackColor = Color.Yellow
         MessageBox.Show("Label Line Number must be Decimal", "Label Line Number Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Return
+
+ErrorExport:
+        MessageBox.Show(Err.Description, "Export Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 #End Region
 

@@ -14,11 +14,9 @@ Partial Public Class RefreshDataExport
         monfic = New StreamWriter(FichierXML, False, System.Text.Encoding.Unicode)
 
         ' One timestamp is taken per export and spliced into every dataType and into the label
-        ' list, so all modification times in the file are identical. The clock value is local, but
-        ' the offset is the literal +00:00 whatever the machine's time zone. For example, a local
-        ' time of 14:05:09 is written as T14:05:09+00:00. The ':' is the current culture's time
-        ' separator, and the year comes from the current culture's calendar.
-        Dim str_TimeChanged As String = DateTime.Now.ToString("yyyy-MM-ddTHH:mm:ss+00:00")
+        ' list, so all modification times in the file are identical. The clock value is local and
+        ' carries the machine's own offset, e.g. T14:05:09+01:00, written in the invariant culture.
+        Dim str_TimeChanged As String = DateTime.Now.ToString("yyyy-MM-ddTHH:mm:sszzz", Globalization.CultureInfo.InvariantCulture)
 
         ' This ends the structure data type whose opening text comes from HeaderStrucutre. It
         ' starts with that type's addData, so it has to follow "</baseType>", and its last line
@@ -3636,23 +3634,26 @@ Partial Public Class RefreshDataExport
 
             'This part of code gives the dataTypes of all Modules involved for Rx,Ry,RWr and RWw
             '----------
+            ' A module type present twice is declared once: each type's text is written the first
+            ' time only.
+            Dim DataTypesWritten As New HashSet(Of String)
             If checkStatusRx = True Then
                 ' The Rx head station types are written once per export, under the same flag as
                 ' the Rx members, before the per-module types.
                 monfic.WriteLine(str_TimeStamp)
                 monfic.WriteLine(str_SASRx)
-                ' One data type is written per matching row, in the same row order as the members.
+                ' One data type is written per module type, at its first row in row order.
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS4_4DE" Or XmlModuleName = "NZ2FTS4_4D" Then
                         ' The E and non-E forms share one data type, whose name carries "(E)".
-                        monfic.WriteLine(Dttp8)
+                        If DataTypesWritten.Add(Dttp8) Then monfic.WriteLine(Dttp8)
                     ElseIf XmlModuleName = "NZ2FTS3_8DE" Or XmlModuleName = "NZ2FTS3_8D" Then
-                        monfic.WriteLine(Dttp7)
+                        If DataTypesWritten.Add(Dttp7) Then monfic.WriteLine(Dttp7)
                     ElseIf XmlModuleName = "NZ2FTS1_16DE" Or XmlModuleName = "NZ2FTS1_16D" Then
-                        monfic.WriteLine(Dttp6)
+                        If DataTypesWritten.Add(Dttp6) Then monfic.WriteLine(Dttp6)
                     ElseIf XmlModuleName = "NZ2FTS2_4A" Then
-                        monfic.WriteLine(Dttp5)
+                        If DataTypesWritten.Add(Dttp5) Then monfic.WriteLine(Dttp5)
                     End If
                 Next i
             End If
@@ -3662,13 +3663,13 @@ Partial Public Class RefreshDataExport
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS4_4TE" Or XmlModuleName = "NZ2FTS4_4T" Then
-                        monfic.WriteLine(Dttp151)
+                        If DataTypesWritten.Add(Dttp151) Then monfic.WriteLine(Dttp151)
                     ElseIf XmlModuleName = "NZ2FTS2_8TE" Or XmlModuleName = "NZ2FTS2_8T" Then
-                        monfic.WriteLine(Dttp150)
+                        If DataTypesWritten.Add(Dttp150) Then monfic.WriteLine(Dttp150)
                     ElseIf XmlModuleName = "NZ2FTS1_16TE" Or XmlModuleName = "NZ2FTS1_16T" Then
-                        monfic.WriteLine(Dttp149)
+                        If DataTypesWritten.Add(Dttp149) Then monfic.WriteLine(Dttp149)
                     ElseIf XmlModuleName = "NZ2FTS3_4R" Then
-                        monfic.WriteLine(Dttp216)
+                        If DataTypesWritten.Add(Dttp216) Then monfic.WriteLine(Dttp216)
                     End If
                 Next i
             End If
@@ -3690,21 +3691,21 @@ Partial Public Class RefreshDataExport
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS_60AD4" Then
-                        monfic.WriteLine(Dttp191)
+                        If DataTypesWritten.Add(Dttp191) Then monfic.WriteLine(Dttp191)
                     ElseIf XmlModuleName = "NZ2FTS_60RD4" Then
-                        monfic.WriteLine(Dttp192)
+                        If DataTypesWritten.Add(Dttp192) Then monfic.WriteLine(Dttp192)
                     ElseIf XmlModuleName = "NZ2FTS_60TD4" Then
-                        monfic.WriteLine(Dttp194)
+                        If DataTypesWritten.Add(Dttp194) Then monfic.WriteLine(Dttp194)
                     ElseIf XmlModuleName = "NZ2FTS_D62P2" Then
                         ' Only the read type of NZ2FTS_D62P2 is written here. Its write type is
                         ' written in the RWw block.
-                        monfic.WriteLine(Dttp197)
+                        If DataTypesWritten.Add(Dttp197) Then monfic.WriteLine(Dttp197)
                     ElseIf XmlModuleName = "NZ2FTS_D66D1" Then
-                        monfic.WriteLine(Dttp199)
+                        If DataTypesWritten.Add(Dttp199) Then monfic.WriteLine(Dttp199)
                     ElseIf XmlModuleName = "NZ2FT_C24" Then
                         ' Only the read type of NZ2FT_C24 is written here. Its write type is
                         ' written in the RWw block.
-                        monfic.WriteLine(Dttp201)
+                        If DataTypesWritten.Add(Dttp201) Then monfic.WriteLine(Dttp201)
                     End If
                 Next i
             End If
@@ -3716,11 +3717,11 @@ Partial Public Class RefreshDataExport
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS_60DA4" Then
-                        monfic.WriteLine(Dttp190)
+                        If DataTypesWritten.Add(Dttp190) Then monfic.WriteLine(Dttp190)
                     ElseIf XmlModuleName = "NZ2FTS_D62P2" Then
-                        monfic.WriteLine(Dttp198)
+                        If DataTypesWritten.Add(Dttp198) Then monfic.WriteLine(Dttp198)
                     ElseIf XmlModuleName = "NZ2FT_C24" Then
-                        monfic.WriteLine(Dttp202)
+                        If DataTypesWritten.Add(Dttp202) Then monfic.WriteLine(Dttp202)
                     End If
                 Next i
             End If

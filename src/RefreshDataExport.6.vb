@@ -401,9 +401,9 @@ Partial Public Class RefreshDataExport
         ' Nbr_Boucle + 1 groups, so 16 data bits write 32 addresses, or 24 in FX5 mode. Slots that
         ' are not written stay Nothing.
         Dim Address(Nbr_Donnees + 16) As String 'Matrice de sortie, on prévois une case en plus pour le cas ou on calculerait 1 seul device
-        ' The / is a floating division and the Integer assignment rounds half to even, so 16 gives
-        ' 1, 24 gives 2 and 40 also gives 2.
-        Dim Nbr_Boucle As Integer = Nbr_Donnees / 16
+        ' The \ is an integer division, so 16 and 24 give 1 and 40 gives 2; the loops then fill at
+        ' most Nbr_Donnees + 16 slots.
+        Dim Nbr_Boucle As Integer = Nbr_Donnees \ 16
         Dim NbrBouclesCount As Integer = Nbr_Boucle
 
         If Nbr_Boucle < 0 Then Nbr_Boucle = 0

@@ -11,8 +11,8 @@ Partial Class RefreshDataExport
     ''' module list held by SliceIO_Main.
     ''' </summary>
     Private Sub PDF(Fichier As String) 'Sub Lancée avec PDF Export !!!
-        ' Any runtime error from here to the end jumps to Err_Export and skips every remaining
-        ' step. That includes drawing, the address lookups, saving and opening.
+        ' Any runtime error from here up to the save jumps to Err_Export and skips every remaining
+        ' step. That includes drawing, the address lookups and saving.
         On Error GoTo Err_Export
 
         Dim doc = New PdfSharp.Pdf.PdfDocument()
@@ -812,14 +812,15 @@ Partial Class RefreshDataExport
         ' This is reached only after all four sections have been drawn.
         doc.Save(File)
         MsgBox("List Of Devices File (PDF) Saved !", vbInformation)
-        ' Opens the saved file with the program the shell associates with PDF. If this fails, the
-        ' success message has already been shown and the error message follows it.
+        ' Opens the saved file with the program the shell associates with PDF. The file is saved
+        ' whether or not this works, so a failure here shows no save error.
+        On Error Resume Next
         Process.Start(File)
         ' Without this the success path would fall through into the error message.
         Exit Sub
 
 Err_Export:
-        ' One message covers every failure in the method, and the cause is not shown.
+        ' One message covers every failure up to the save, and the cause is not shown.
         MsgBox("Erreur during PDF save", vbCritical, "Error")
 
     End Sub

@@ -9,8 +9,7 @@ Partial Public Class SliceIO_Main
 
     Private Sub PDF(ByVal Fichier As String)
 
-        ' Any error from here on, including in Save or in opening the file, ends in the single
-        ' message at Erreur.
+        ' Any error from here on up to Save, Save included, ends in the single message at Erreur.
         On Error GoTo Erreur
 
         Dim MyDocument As New PdfSharp.Pdf.PdfDocument
@@ -267,7 +266,9 @@ Partial Public Class SliceIO_Main
         path = Fichier
 
         MyDocument.Save(path)
-        ' Opens the saved file with the program Windows associates with its extension.
+        ' Opens the saved file with the program Windows associates with its extension. The file is
+        ' saved whether or not this works, so a failure here shows no save error.
+        On Error Resume Next
         System.Diagnostics.Process.Start(path)
         Exit Sub
 Erreur:

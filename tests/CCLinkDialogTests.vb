@@ -64,6 +64,16 @@ Public Class CCLinkDialogTests
         Assert.Equal({"RY", "0", "0000", "00000", "", "Specify Device", "Y", "0", "0"}, lines(1).Split(vbTab).Take(9))
         Assert.Equal({"RWr", "0", "0000", "00000", "", "Specify Device", "W", "0", "0"}, lines(2).Split(vbTab).Take(9))
         Assert.StartsWith("RWw" & vbTab, lines(3))
+
+        ' The last device address of the 64 Rx points for each kind of device, then in FX5 octal.
+        For Each area In {"B 100 13F", "W 10 13.F", "D 100 103.F", "M 100 163", "X 100 177"}
+            Dim typed = area.Split(" "c)
+            Type(dialog, "RxDeviceType", typed(0))
+            Type(dialog, "RxStartAddress", typed(1))
+            CType(Member(dialog, "FX5Calculation"), CheckBox).Checked = typed(0) = "X"
+            Click(dialog, "BP_CopyPast_Click")
+            Assert.EndsWith(String.Join(vbTab, "", typed(0), "63", typed(1), typed(2)), Clipboard.GetText().Split({vbCrLf}, StringSplitOptions.None)(0))
+        Next
     End Sub
 
     <Fact>
@@ -108,15 +118,23 @@ Public Class CCLinkDialogTests
             Assert.Contains(expected, xml)
         Next
         Assert.DoesNotContain("Communication_Speed_Setting_Status", xml)
+
+        dialog = OpenDialog()
+        Type(dialog, "RyDeviceType", "W")
+        path = NewFile("bt.xml")
+        Export(dialog, path)
+        Assert.Contains("<member name=""DO3"" address=""W1.3"" />", IO.File.ReadAllText(path))
     End Sub
 
     <Fact>
     Sub AnNZ2FTGNStationExportsItsLabelsAndMembers()
         Dim main = StartMainWindow()
-        Add(main, "NZ2FT-GN", "NZ2FTS4-4DE", "NZ2FT-C24", "NZ2FTS-60DA4")
+        Add(main, "NZ2FT-GN", "NZ2FTS4-4DE", "NZ2FT-C24", "NZ2FTS-60DA4", "NZ2FTS4-4D", "NZ2FTS-60AD4", "NZ2FTS-60AD4", "NZ2FTS4-4TE")
         Dim dialog = OpenDialog()
         Type(dialog, "RxDeviceType", "M")
         Type(dialog, "RxStartAddress", "100")
+        Type(dialog, "RyDeviceType", "B")
+        Type(dialog, "RyStartAddress", "300")
         Type(dialog, "RWrDeviceType", "D")
         Type(dialog, "RWrStartAddress", "200")
         Type(dialog, "VariableLineNumber_Text", "3")
@@ -127,10 +145,13 @@ Public Class CCLinkDialogTests
                           "<member name=""Diagnostic_Alarm_Event_Notify"" address=""M100"" />", "<member name=""DI0"" address=""M116"" />",
                           "<member name=""Communication_Speed_Setting_Status"" address=""D203.4"" />",
                           "<member name=""Received_Data"" address=""D205"" />", "<member name=""Transmission_Data"" address=""W5"" />",
-                          "<member name=""AO0"" address=""WC"" />", "<variableLineNumber number=""3"" />"}
+                          "<member name=""AO0"" address=""WC"" />", "<member name=""System_Area"" address=""B300"" />", "<variableLineNumber number=""3"" />"}
             Assert.Contains(expected, xml)
         Next
         Assert.DoesNotContain("name="" http://www.mitsubishielectric.com/xml/variableLineNumber""", xml)
+        For Each declared In {"NZ2FTS4_4D(E)_Process_Data", "NZ2FTS_60AD4_Process_Data"}
+            Assert.Single(System.Text.RegularExpressions.Regex.Matches(xml, "<dataType name=""" & System.Text.RegularExpressions.Regex.Escape(declared) & """>"))
+        Next
     End Sub
 
     <Fact>
@@ -154,6 +175,18 @@ Public Class CCLinkDialogTests
         Type(dialog, "RxStartAddress", "G1")
         Assert.Equal({"Device Type Error: Rx Area must be Hexadecimal"}, Export(dialog, path))
         Assert.False(IO.File.Exists(path))
+    End Sub
+
+    <Fact>
+    Sub AFileThatCannotBeWrittenIsReportedWithItsCause()
+        Dim path = NewFile(New String("a"c, 300) & ".xml")
+        For Each head In {"NZ2FT-GN", "NZ2FT-BT"}
+            Dim main = StartMainWindow()
+            Add(main, head, "NZ2FTS4-4DE")
+            Dim dialog = OpenDialog()
+            Assert.StartsWith("Export Error: ", Export(dialog, path).Last())
+            Assert.NotEqual(Color.Yellow, CType(Member(dialog, "VariableLineNumber_Text"), Control).BackColor)
+        Next
     End Sub
 
     <Fact>
