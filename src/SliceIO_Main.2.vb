@@ -903,7 +903,7 @@ Partial Public Class SliceIO_Main
         NZ2FTS3_8D.Setting_DataProfinet = 24  '24 bytes
         NZ2FTS3_8D.ParameterProfinet = 88
         NZ2FTS3_8D.Diagnostic_DataProfinet = 32   '32 bytes
-        NZ2FTS3_8D.Input_Process_DataProfinet = 8
+        NZ2FTS3_8D.Input_Process_DataProfinet = 16  '16 bytes
         NZ2FTS3_8D.Output_Process_DataProfinet = 0
         NZ2FTS3_8D.Setting_Data_ModbusTCP = 24
         NZ2FTS3_8D.Parameter_ModbusTCP = 88

@@ -101,10 +101,9 @@ Partial Public Class SliceIO_Main
                 ModuleInfo.Rows(0).Cells(0).Value = Module_Position.Article_Number ' Insertion of values for module
                 ModuleInfo.Rows(0).Cells(1).Value = Module_Position.Module_Name
                 ModuleInfo.Rows(0).Cells(2).Value = Module_Position.Module_Designation
-                ' This path calculates with type 0, so column 3 gets I_sys and column 4 gets 0
-                ' whatever the head's own type.
-                ModuleInfo.Rows(0).Cells(3).Value = Calcul_Conso_ModuleV2_Inputs(Module_Position, 0, 1)
-                ModuleInfo.Rows(0).Cells(4).Value = Calcul_Conso_ModuleV2_Outputs(Module_Position, 0, 1)
+                ' Calculated with the head's own type, as for the first head.
+                ModuleInfo.Rows(0).Cells(3).Value = Calcul_Conso_ModuleV2_Inputs(Module_Position, Module_Position.Module_Type, 1)
+                ModuleInfo.Rows(0).Cells(4).Value = Calcul_Conso_ModuleV2_Outputs(Module_Position, Module_Position.Module_Type, 1)
             End If
 
             LabelHeader.Text = Module_Position.Module_Name
@@ -601,6 +600,8 @@ Partial Public Class SliceIO_Main
         Exit Sub
 
 Erreur:
+        ' Releases the file when the error came after it was opened.
+        If Maison IsNot Nothing Then Maison.Close()
         MsgBox("Erreur during save", vbCritical, "Error") 'display a message when error and Interupt the sub
     End Sub
 

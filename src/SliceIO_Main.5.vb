@@ -33,6 +33,8 @@ Partial Public Class SliceIO_Main
     Private Sub ModuleInfo_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles ModuleInfo.EditingControlShowing
         ' The cast requires every editable column to use a TextBox editor; any other editing
         ' control makes CType throw.
+        ' The editing TextBox is reused, so the handler is removed before it is added again.
+        RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress
         AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress
     End Sub
 
@@ -609,10 +611,10 @@ Partial Public Class SliceIO_Main
                         SpaceMemory_Param = SpaceMemory_Param + MODULE_Tab(Ligne).ParameterProfinet
                         SpaceMemory_Diag = SpaceMemory_Diag + MODULE_Tab(Ligne).Diagnostic_DataProfinet
 
-                        ' The limit test adds 2 to the bit total, while the label adds 2 to the
-                        ' byte figure. Example: 80 bits passes the test as 82 <= 4096 and shows 80
-                        ' / 8 + 2 = 12.
-                        If SpaceMemory_In + 2 <= SpaceMemory_MAX Then
+                        ' The limit test adds 16 bits to the bit total, the 2 bytes the label adds
+                        ' to the byte figure. Example: 80 bits passes the test as 96 <= 4096 and
+                        ' shows 80 / 8 + 2 = 12.
+                        If SpaceMemory_In + 16 <= SpaceMemory_MAX Then
                             ' An empty input total shows 0 rather than the 2 added above.
                             If SpaceMemory_In > 0 Then
                                 Input_Size_Network.ForeColor = Color.Black
@@ -628,11 +630,12 @@ Partial Public Class SliceIO_Main
                             Input_Size_Network.Text = "Inputs Size (bytes) = " & SpaceMemory_In / 8 + 2 & ">" & SpaceMemory_MAX / 8 & " bytes"
                         End If
 
-                        If SpaceMemory_Out + 2 <= SpaceMemory_MAX Then
+                        If SpaceMemory_Out + 16 <= SpaceMemory_MAX Then
                             If SpaceMemory_Out > 0 Then
                                 Output_Size_Network.ForeColor = Color.Black
                                 Output_Size_Network.Text = "Outputs Size (bytes) = " & SpaceMemory_Out / 8 + 2
                             Else
+                                Output_Size_Network.ForeColor = Color.Black
                                 Output_Size_Network.Text = "Outputs Size (bytes) = 0"
                             End If
                         Else

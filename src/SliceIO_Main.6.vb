@@ -96,10 +96,11 @@ ErrorHandler:
         End If
     End Sub
     Private Sub ClearPictureBox(pb() As PictureBox, Size_Buffer As Integer)
-        ' Each removed picture also steps the X position back 20 px and lowers the module counter
-        ' by one.
+        ' Each removed picture is disposed, and also steps the X position back 20 px and lowers the
+        ' module counter by one.
         For i As Integer = 0 To Size_Buffer
             Me.Controls.Remove(pb(i))
+            pb(i).Dispose()
             Emplacement_Module_X = Emplacement_Module_X - 20
             Compteur_Module = Compteur_Module - 1
         Next i
@@ -128,7 +129,7 @@ ErrorHandler:
         downloadFile.ProgressBar_Open.Maximum = ListFile.Count - 1
 
         Msg_Info_Open = " INFORMATION : " & vbNewLine & vbNewLine
-        If ListFile.Count < 1 Then
+        If ListFile.Count = 2 Then
             ' Count minus one leaves out the head line.
             Msg_Info_Open = Msg_Info_Open & CStr(ListFile.Count - 1) & " module has been added on the configuration"
         Else
@@ -242,9 +243,10 @@ ErrorHandler:
             Case "NZ2FT-C24"
                 Read_LVI = 28
             Case Else
-                ' After this message the function still returns 0, so an unknown name is loaded as
-                ' the first head module.
+                ' After this message the error ends the load in FileOpen's handler, before the
+                ' station is changed.
                 MsgBox("Erreur during File opening ! - Module not found", vbCritical, "Error")
+                Err.Raise(5)
         End Select
         Return Read_LVI
     End Function
@@ -310,8 +312,8 @@ ErrorHandler:
                 ModuleInfo.Rows(0).Cells.Item(0).Value = ModuleFile.Article_Number
                 ModuleInfo.Rows(0).Cells.Item(1).Value = ModuleFile.Module_Name
                 ModuleInfo.Rows(0).Cells.Item(2).Value = ModuleFile.Module_Designation
-                ModuleInfo.Rows(0).Cells.Item(3).Value = Calcul_Conso_ModuleV2_Inputs(ModuleFile, 0, 1)
-                ModuleInfo.Rows(0).Cells.Item(4).Value = Calcul_Conso_ModuleV2_Outputs(ModuleFile, 0, 1)
+                ModuleInfo.Rows(0).Cells.Item(3).Value = Calcul_Conso_ModuleV2_Inputs(ModuleFile, ModuleFile.Module_Type, 1)
+                ModuleInfo.Rows(0).Cells.Item(4).Value = Calcul_Conso_ModuleV2_Outputs(ModuleFile, ModuleFile.Module_Type, 1)
 
             End If
 
@@ -503,8 +505,9 @@ ErrorHandler:
     End Sub
     Private Sub ModuleInfo_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles ModuleInfo.CellContentClick
 
-        ' RowIndex > 0 excludes both the column header (-1) and the head row (0).
-        If ModuleInfo.Rows.Count > 1 And e.RowIndex > 0 Then
+        ' RowIndex > 0 excludes both the column header (-1) and the head row (0); only the
+        ' check box of column 5 flips the flag.
+        If ModuleInfo.Rows.Count > 1 And e.RowIndex > 0 And e.ColumnIndex = 5 Then
 
             ModuleInfo.Rows.Item(e.RowIndex).Cells.Item(5).Value = Not ModuleInfo.Rows(e.RowIndex).Cells.Item(5).Value
 

@@ -117,6 +117,10 @@ Public Class MainWindowTests
         Dim bt = DefaultForm("SliceIO_Main")
         Assert.Equal("STA Occupied : 1 Occupied (Total Rx/Ry= 64)", TextOf(bt, "StationOccuped_TXT"))
         Assert.Equal("Expended Cycle : Quadruple (Total RWw/RWr= 16)", TextOf(bt, "Expended_Cycle_TXT"))
+
+        Dim pn = StartMainWindow()
+        Add(pn, "NZ2FT-PN", "NZ2FTS3-8D")
+        Assert.Equal("Inputs Size (bytes) = 4", TextOf(pn, "Input_Size_Network"))
     End Sub
 
     <Fact>
@@ -147,6 +151,8 @@ Public Class MainWindowTests
 
         Grid(main).Rows(1).Cells(3).Value = "500"
         Assert.Equal({"ZONE 1;585;4015"}, ZoneText(main))
+        Run(main, "ModuleInfo_CellContentClick", Grid(main), New DataGridViewCellEventArgs(3, 1))
+        Assert.Equal("500;0;True", RowText(Grid(main), 1, 3, 4, 5))
 
         Run(main, "ModuleInfo_CellContentClick", Grid(main), New DataGridViewCellEventArgs(5, 2))
         Assert.Equal("15;25;False", RowText(Grid(main), 2, 3, 4, 5))
