@@ -26,8 +26,6 @@ Partial Class RefreshDataExport
 
         Dim stream As New MemoryStream
         My.Resources.LOGO_SolreRex.Save(stream, Drawing.Imaging.ImageFormat.Png)
-
-        Dim Donnees() As Byte = stream.GetBuffer()
         Dim logo As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(stream)
 
         ' The logo is drawn at one sixteenth of its pixel size, in points, with its top-left
@@ -47,7 +45,6 @@ Partial Class RefreshDataExport
         fontTitle_1 = New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyle.Regular)
         gfx1.DrawString("Device List :", fontTitle_4, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(10, 70, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
-        Dim stream_first As MemoryStream = New MemoryStream
         ' Count is the vertical position, in points from the page top, of the next line. It starts
         ' at 100, below "Device List :" at 70, and each heading or address line adds 10.
         Dim Count As Integer = 100
@@ -806,16 +803,14 @@ Partial Class RefreshDataExport
 
         ' ******************* STEP 3 : OPEN FILE ********************************
 
-        Dim File As String = Fichier
-
         On Error GoTo Err_Export
         ' This is reached only after all four sections have been drawn.
-        doc.Save(File)
+        doc.Save(Fichier)
         MsgBox("List Of Devices File (PDF) Saved !", vbInformation)
         ' Opens the saved file with the program the shell associates with PDF. The file is saved
         ' whether or not this works, so a failure here shows no save error.
         On Error Resume Next
-        Process.Start(File)
+        Process.Start(Fichier)
         ' Without this the success path would fall through into the error message.
         Exit Sub
 

@@ -111,7 +111,6 @@ Partial Public Class RefreshDataExport
         End If
 
         Dim NbrPlc As Integer
-        Dim I As Integer
         Dim NbBit_MOD16 As Integer
         Dim NbBit_FX5 As Integer
         Dim Address_base10 As String
@@ -120,13 +119,10 @@ Partial Public Class RefreshDataExport
         FinalAddressCalculationBit = ""
         ' A started block counts whole, so 24 data give 2 blocks and 40 data give 3.
         NbrPlc = (Nbr_Donnees + 15) \ 16
-        NbBit_FX5 = NbrPlc
         If NbrPlc < 0 Then
             NbrPlc = 0
         End If
-        I = 0
         Address_base10 = DeviceStartAdress
-        NbBit_MOD16 = 15
         If FX5Calculation.Checked Then
             NbBit_MOD16 = 7
             NbBit_FX5 = NbrPlc * 2
@@ -147,7 +143,6 @@ Partial Public Class RefreshDataExport
                             ' rather than concatenating, and the result is decimal text, not hex.
                             FinalAddressCalculationBit = Address_base10 + k + AdressOffset
 
-                            I = I + 1
                         Next
                         Address_base10 = Address_base10 + &HA
                     Next
@@ -157,7 +152,6 @@ Partial Public Class RefreshDataExport
                             ' The start text is read as hex through the "&H" prefix, so it must
                             ' hold only hex digits; empty text makes CInt throw.
                             FinalAddressCalculationBit = Hex(CInt("&H" + Address_base10) + k + AdressOffset)
-                            I = I + 1
                         Next
                         Address_base10 = Hex(CInt("&H" + Address_base10) + &H10)
                     Next
@@ -166,7 +160,6 @@ Partial Public Class RefreshDataExport
                 For j = 0 To NbrPlc - 1
                     For k = 0 To 15
                         FinalAddressCalculationBit = Hex(CInt("&H" + Address_base10) + k + AdressOffset)
-                        I = I + 1
                     Next
                     Address_base10 = Hex(CInt("&H" + Address_base10) + &H10)
                 Next
@@ -174,7 +167,6 @@ Partial Public Class RefreshDataExport
                 For j = 0 To Nbr_Donnees - 1
                     ' Decimal addressing: start "100" with 32 data and offset 0 returns 131.
                     FinalAddressCalculationBit = DeviceStartAdress + j + AdressOffset
-                    I = I + 1
                 Next
 
             Case "D", "R", "ZR", "RD"
@@ -183,7 +175,6 @@ Partial Public Class RefreshDataExport
                         ' "+" binds tighter than "&", so word and offset are added before the bit
                         ' is appended as one hex digit 0–F.
                         FinalAddressCalculationBit = DeviceStartAdress + AdressOffset & "." & Hex(k)
-                        I = I + 1
                     Next
                     DeviceStartAdress = DeviceStartAdress + 1
                 Next
@@ -193,7 +184,6 @@ Partial Public Class RefreshDataExport
                     For k = 0 To 15
                         ' Unlike the D/R group, the word number here is added and shown in hex.
                         FinalAddressCalculationBit = Hex(CInt("&H" + Address_base10) + AdressOffset) + "." + Hex(k)
-                        I = I + 1
                     Next
                     Address_base10 = Hex(CInt("&H" + Address_base10) + &H1)
                 Next

@@ -3451,7 +3451,6 @@ Partial Public Class RefreshDataExport
             '------------
 
             Dim varCountRead As Integer = 1
-            Dim countRead As Integer = 1
             ' varCountRead is the running member number handed to each member writer. It starts at
             ' 1 and goes up by one after each member, carrying on across all four sections.
             ' Example: Rx with two input modules gives the status word 1, the modules 2 and 3, and
@@ -3474,19 +3473,15 @@ Partial Public Class RefreshDataExport
 
                     If XmlModuleName = "NZ2FTS4_4DE" Or XmlModuleName = "NZ2FTS4_4D" Then
                         monfic.WriteLine(NZ2FTS4_4DE_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS3_8DE" Or XmlModuleName = "NZ2FTS3_8D" Then
                         monfic.WriteLine(NZ2FTS3_8DE_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS1_16DE" Or XmlModuleName = "NZ2FTS1_16D" Then
                         monfic.WriteLine(NZ2FTS1_16DE_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS2_4A" Then
                         monfic.WriteLine(NZ2FTS2_4A_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     End If
 
@@ -3511,19 +3506,15 @@ Partial Public Class RefreshDataExport
 
                     If XmlModuleName = "NZ2FTS4_4TE" Or XmlModuleName = "NZ2FTS4_4T" Then
                         monfic.WriteLine(NZ2FTS4_4TE_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS2_8TE" Or XmlModuleName = "NZ2FTS2_8T" Then
                         monfic.WriteLine(NZ2FTS2_8TE_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS1_16TE" Or XmlModuleName = "NZ2FTS1_16T" Then
                         monfic.WriteLine(NZ2FTS1_16TE_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS3_4R" Then
                         monfic.WriteLine(NZ2FTS3_4R_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     End If
 
@@ -3567,27 +3558,21 @@ Partial Public Class RefreshDataExport
                     ' members, two data types and two labels.
                     If XmlModuleName = "NZ2FTS_60AD4" Then
                         monfic.WriteLine(NZ2FTS_60AD4_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS_60RD4" Then
                         monfic.WriteLine(NZ2FTS_60RD4_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS_60TD4" Then
                         monfic.WriteLine(NZ2FTS_60TD4_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS_D62P2" Then
                         monfic.WriteLine(NZ2FTS_D62P2_DataRead(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS_D66D1" Then
                         monfic.WriteLine(NZ2FTS_D66D1_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FT_C24" Then
                         monfic.WriteLine(NZ2FT_C24_DataRead(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     End If
                 Next i
@@ -3607,15 +3592,12 @@ Partial Public Class RefreshDataExport
 
                     If XmlModuleName = "NZ2FTS_60DA4" Then
                         monfic.WriteLine(NZ2FTS_60DA4_Data(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FTS_D62P2" Then
                         monfic.WriteLine(NZ2FTS_D62P2_DataWrite(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     ElseIf XmlModuleName = "NZ2FT_C24" Then
                         monfic.WriteLine(NZ2FT_C24_DataWrite(varCountRead, i))
-                        countRead += 1
                         varCountRead += 1
                     End If
 

@@ -516,7 +516,6 @@ Partial Public Class RefreshDataExport
 
         Dim Address(Nbr_Donnees) As String 'Matrice de sortie
 
-        Dim Nbr_Boucle As Integer = Nbr_Donnees / 16 - 1
         Dim LCpt As Integer = Nbr_Donnees - 1
 
         Dim Interator As Integer = 0
@@ -554,8 +553,7 @@ Partial Public Class RefreshDataExport
     ''' because of Option Compare Text.
     ''' </summary>
     Private Sub RxDeviceType_TextChanged(sender As Object, e As EventArgs) Handles RxDeviceType.TextChanged
-        Dim DEV = RxDeviceType.Text
-        Select Case DEV
+        Select Case RxDeviceType.Text
             Case "X", "M", "L", "B", "D", "W", "R", "ZR", "RD"
             Case Else
                 RxDeviceType.Text = "X"

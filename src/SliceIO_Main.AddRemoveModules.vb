@@ -448,9 +448,6 @@ Partial Public Class SliceIO_Main
     End Sub
 
     Private Sub ListView1_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles ListView1.ItemDrag
-
-        Dim Object_move As ListView
-        Object_move = sender
         ' nom is set only for the first five list items.
         If (ListView1.FocusedItem.Index < 5) Then
             nom = ListView1.SelectedItems(0).Tag

@@ -146,12 +146,7 @@ Partial Public Class SliceIO_Main
                     StationOccuped_TXT.Visible = False
                     Expended_Cycle_TXT.Visible = False
 
-                    SpaceMemory_MAX_Rx = 8192
-                    SpaceMemory_MAX_Ry = 8192
-                    SpaceMemory_MAX_RWr = 8192
-
-                    ' Only this value is used in the comparisons below; 8192 bits shows as 1024
-                    ' bytes.
+                    ' The limit is in bits; 8192 bits shows as 1024 bytes.
                     SpaceMemory_MAX = 8192
 
                     ' These two totals are declared As Object, so their sums and comparisons are
@@ -304,37 +299,26 @@ Partial Public Class SliceIO_Main
                     Dim SpaceMemory_In_Rx As Integer
                     Dim SpaceMemory_In_Rx_Tmp As Integer
                     Dim SpaceMemory_In_Rx_Bytes As Integer
-                    Dim SpaceMemory_In_Rx_Bits As Integer
                     Dim SpaceMemory_In_Rx_Words As Integer
 
                     Dim SpaceMemory_Out_Ry As Integer
                     Dim SpaceMemory_Out_Ry_Tmp As Integer
                     Dim SpaceMemory_Out_Ry_Bytes As Integer
-                    Dim SpaceMemory_Out_Ry_Bits As Integer
                     Dim SpaceMemory_Out_Ry_Words As Integer
 
                     Dim SpaceMemory_In_RWr_Offset As Integer
                     Dim SpaceMemory_In_RWr_BytesOccupied As Integer
 
-                    Dim SpaceMemory_Out_RWw_Offset As Integer
                     Dim SpaceMemory_Out_RWw_BytesOccupied As Integer
 
-                    Dim SpaceMemory_In As Integer
-                    Dim SpaceMemory_Out As Integer
-                    Dim SpaceMemory_Param As Integer
-                    Dim SpaceMemory_Diag As Integer
-
                     SpaceMemory_In_Rx_Bytes = 0
-                    SpaceMemory_In_Rx_Bits = 0
                     SpaceMemory_In_Rx_Words = 0
                     SpaceMemory_Out_Ry_Bytes = 0
-                    SpaceMemory_Out_Ry_Bits = 0
                     SpaceMemory_Out_Ry_Words = 0
 
                     SpaceMemory_In_Rx = 0
                     SpaceMemory_Out_Ry = 0
                     SpaceMemory_In_RWr_Offset = 0
-                    SpaceMemory_Out_RWw_Offset = 0
                     SpaceMemory_In_Rx_Tmp = 0
                     SpaceMemory_Out_Ry_Tmp = 0
                     SpaceMemory_In_RWr_BytesOccupied = 0
@@ -379,8 +363,8 @@ Partial Public Class SliceIO_Main
                         ' give Rx 32, Ry 0, RWr 4 and RWw 4.
                         SpaceMemory_In_Rx = SpaceMemory_In_Rx_Tmp + SpaceMemory_Out_Ry_Tmp
                         SpaceMemory_Out_Ry = 2 * SpaceMemory_In_RWr_Offset
-                        SpaceMemory_In_RWr_BytesOccupied = SpaceMemory_In_Rx_Words * 1 + SpaceMemory_In_Rx_Bytes
-                        SpaceMemory_Out_RWw_BytesOccupied = SpaceMemory_Out_Ry_Words * 1 + SpaceMemory_Out_Ry_Bytes
+                        SpaceMemory_In_RWr_BytesOccupied = SpaceMemory_In_Rx_Words + SpaceMemory_In_Rx_Bytes
+                        SpaceMemory_Out_RWw_BytesOccupied = SpaceMemory_Out_Ry_Words + SpaceMemory_Out_Ry_Bytes
 
                     Next
 
@@ -455,31 +439,25 @@ Partial Public Class SliceIO_Main
                     Dim SpaceMemory_In_Rx As Integer
                     Dim SpaceMemory_In_Rx_Tmp As Integer
                     Dim SpaceMemory_In_Rx_Bytes As Integer
-                    Dim SpaceMemory_In_Rx_Bits As Integer
                     Dim SpaceMemory_In_Rx_Words As Integer
 
                     Dim SpaceMemory_Out_Ry As Integer
                     Dim SpaceMemory_Out_Ry_Tmp As Integer
                     Dim SpaceMemory_Out_Ry_Bytes As Integer
-                    Dim SpaceMemory_Out_Ry_Bits As Integer
                     Dim SpaceMemory_Out_Ry_Words As Integer
 
                     Dim SpaceMemory_In_RWr_Offset As Integer
                     Dim SpaceMemory_In_RWr_BytesOccupied As Integer
-                    Dim SpaceMemory_Out_RWw_Offset As Integer
                     Dim SpaceMemory_Out_RWw_BytesOccupied As Integer
 
                     SpaceMemory_In_Rx_Bytes = 0
-                    SpaceMemory_In_Rx_Bits = 0
                     SpaceMemory_In_Rx_Words = 0
                     SpaceMemory_Out_Ry_Bytes = 0
-                    SpaceMemory_Out_Ry_Bits = 0
                     SpaceMemory_Out_Ry_Words = 0
 
                     SpaceMemory_In_Rx = 0
                     SpaceMemory_Out_Ry = 0
                     SpaceMemory_In_RWr_Offset = 0
-                    SpaceMemory_Out_RWw_Offset = 0
                     SpaceMemory_In_Rx_Tmp = 0
                     SpaceMemory_Out_Ry_Tmp = 0
                     SpaceMemory_In_RWr_BytesOccupied = 0
@@ -518,8 +496,8 @@ Partial Public Class SliceIO_Main
 
                         SpaceMemory_In_Rx = SpaceMemory_In_Rx_Tmp + SpaceMemory_Out_Ry_Tmp
                         SpaceMemory_Out_Ry = 2 * SpaceMemory_In_RWr_Offset
-                        SpaceMemory_In_RWr_BytesOccupied = SpaceMemory_In_Rx_Words * 1 + SpaceMemory_In_Rx_Bytes
-                        SpaceMemory_Out_RWw_BytesOccupied = SpaceMemory_Out_Ry_Words * 1 + SpaceMemory_Out_Ry_Bytes
+                        SpaceMemory_In_RWr_BytesOccupied = SpaceMemory_In_Rx_Words + SpaceMemory_In_Rx_Bytes
+                        SpaceMemory_Out_RWw_BytesOccupied = SpaceMemory_Out_Ry_Words + SpaceMemory_Out_Ry_Bytes
 
                     Next
 

@@ -13,7 +13,6 @@ Partial Public Class SliceIO_Main
         On Error GoTo Erreur
 
         Dim MyDocument As New PdfSharp.Pdf.PdfDocument
-        Dim path As String
         MyDocument.Info.Title = "Slice IO Configuration"
         MyDocument.Info.Author = "Contoso Automation Ltd"
         MyDocument.Info.Subject = "Performed with Slice IO Configurator Software"
@@ -23,7 +22,6 @@ Partial Public Class SliceIO_Main
 
         Dim MyStream As MemoryStream = New MemoryStream()
         My.Resources.LOGO_SolreRex.Save(MyStream, Imaging.ImageFormat.Png)
-        Dim bytes() As Byte = MyStream.GetBuffer()
         Dim parx As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(MyStream)
 
         ' Drawn at one sixteenth of the bitmap's pixel size.
@@ -34,10 +32,6 @@ Partial Public Class SliceIO_Main
         Dim Font As New PdfSharp.Drawing.XFont("Verdana", 20, PdfSharp.Drawing.XFontStyle.BoldItalic)
         gr.DrawString("Slice IO Configuration", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(0, 10, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopCenter)
 
-        Dim TextString As String
-        Font = New PdfSharp.Drawing.XFont("Verdana", 12, PdfSharp.Drawing.XFontStyle.Regular)
-
-
         Font = New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyle.Bold Or PdfSharp.Drawing.XFontStyle.Underline)
 
         ' Everything through the parts-list page sits inside this block. With no rows, only the
@@ -45,8 +39,6 @@ Partial Public Class SliceIO_Main
         If ModuleInfo.Rows.Count <> 0 Then
 
             gr.DrawString("Your Configuration :", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(10, 70, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
-
-            Font = New PdfSharp.Drawing.XFont("Verdana", 12, PdfSharp.Drawing.XFontStyle.Regular)
 
             Dim Bg_Xinitial As Single = 10
             Dim Bg_Yinitial As Single = 100
@@ -57,7 +49,6 @@ Partial Public Class SliceIO_Main
 
             If ModuleInfo.Rows.Count > 0 Then
                 PictureBoxHeader.Image.Save(MyStream3, Imaging.ImageFormat.Png)
-                Dim bytes3() As Byte = MyStream3.GetBuffer()
                 parx3 = PdfSharp.Drawing.XImage.FromStream(MyStream3)
 
                 gr.DrawImage(parx3, New PdfSharp.Drawing.XRect(Bg_Xinitial, Bg_Yinitial, PictureBoxHeader.Width / 4, PictureBoxHeader.Height / 4))
@@ -70,7 +61,6 @@ Partial Public Class SliceIO_Main
 
                 MyStream3 = New MemoryStream()
                 grille(0).Image.Save(MyStream3, Imaging.ImageFormat.Png)
-                Dim bytes3() As Byte = MyStream3.GetBuffer()
                 parx3 = PdfSharp.Drawing.XImage.FromStream(MyStream3)
 
                 gr.DrawImage(parx3, New PdfSharp.Drawing.XRect(Bg_Xinitial + Ecart, Bg_Yinitial, grille(0).Width / 4, grille(0).Height / 4))
@@ -83,7 +73,6 @@ Partial Public Class SliceIO_Main
 
                         MyStream3 = New MemoryStream()
                         grille(i).Image.Save(MyStream3, Imaging.ImageFormat.Png)
-                        bytes3 = MyStream3.GetBuffer()
                         parx3 = PdfSharp.Drawing.XImage.FromStream(MyStream3)
 
                         ' Every slice is drawn at the height of grille(0).
@@ -147,8 +136,6 @@ Partial Public Class SliceIO_Main
 
 
             For i As Integer = 0 To ModuleInfo.Rows.Count - 1
-                TextString = ModuleInfo.Rows(i).Cells(0).Value & "                                     " & ModuleInfo.Rows(i).Cells(1).Value & "                                   " & ModuleInfo.Rows(i).Cells(2).Value
-
                 ' Rows 0 to 50 go on the first page at y 200 to 700. At row 51 one A4 page is
                 ' added and rows continue from y 20. Caluclated_Yrect limits this to a single
                 ' extra page.
@@ -222,7 +209,6 @@ Partial Public Class SliceIO_Main
         gr.DrawString("Slice IO Configuration", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(0, 10, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopCenter)
 
         '################################### FOOTER FOR SECOND PAGE ########################################
-        Caluclated_Yrect = True
         Yrect_ADDpage = 120
 
         Font = New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyle.Bold Or PdfSharp.Drawing.XFontStyle.Underline)
@@ -263,13 +249,11 @@ Partial Public Class SliceIO_Main
 
 
         '#######################################################################################################
-        path = Fichier
-
-        MyDocument.Save(path)
+        MyDocument.Save(Fichier)
         ' Opens the saved file with the program Windows associates with its extension. The file is
         ' saved whether or not this works, so a failure here shows no save error.
         On Error Resume Next
-        System.Diagnostics.Process.Start(path)
+        System.Diagnostics.Process.Start(Fichier)
         Exit Sub
 Erreur:
         MsgBox("Erreur during save", MsgBoxStyle.Critical, "Error")
@@ -289,8 +273,6 @@ Erreur:
         Dim Module_STA(4, 4) As Integer
         Dim Module_CE(4, 4) As Integer
 
-        Dim Compteur_ligne As Integer
-        Dim Compteur_colonne As Integer
         StationOccuped_TXT.Visible = True
         Expended_Cycle_TXT.Visible = True
 
@@ -363,10 +345,8 @@ Erreur:
         Dim CE_SIZE_SELECT As Integer
         Dim CE_SIZE_COMPARE As Integer
         Dim CE_SIZE_SELECT_COMP As Integer
-        Dim CE_SIZE_COMPARE_COMP As Integer
         Dim STA_SIZE_SELECT As Integer
         Dim STA_SIZE_SELECT_COMP As Integer
-        Dim STA_SIZE_COMPARE_COMP As Integer
         ' Holds a Module_STA value, the smallest accepted so far. 897 is one above the largest
         ' entry, 896, so the first fitting cell always passes.
         CE_SIZE_SELECT = 897
