@@ -189,37 +189,37 @@ L0:
     ''' </summary>
     Private Sub TSN_XML_Export()
         'Check if no space is present in label name
-        Dim Check As Boolean = True
+        Dim SDTNameOK As Boolean = True
 
         ' The four flags start False, so an unlisted device type for any area blocks the export
         ' without any message.
-        Dim FinalAddrss_CellD_Valid As Boolean = False
-        Dim FinalAddrss_CellE_Valid As Boolean = False
+        Dim RxMappingOK As Boolean = False
+        Dim RyMappingOK As Boolean = False
 
-        Dim FinalAddrss_CellH_Valid As Boolean = False
-        Dim FinalAddrss_CellI_Valid As Boolean = False
+        Dim RxOctal As Boolean = False
+        Dim RyOctal As Boolean = False
 
-        Dim FinalAddrss_CellK_Valid As Boolean = False
-        Dim FinalAddrss_CellL_Valid As Boolean = False
+        Dim RWrMappingOK As Boolean = False
+        Dim RWwMappingOK As Boolean = False
 
         ' Check if no space is present in Line Tunnel name
         If SDT_Name.Text.IndexOf(" ") <> -1 Then
             SDT_Name.BackColor = Color.Yellow
             MessageBox.Show("SDT Name can't use space character !", "SDT Name Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Check = False
+            SDTNameOK = False
         End If
 
         'Check if no space is present in Global Label Group Name
         If Global_Label_Groupe_Name.Text.IndexOf(" ") <> -1 Then
             Global_Label_Groupe_Name.BackColor = Color.Yellow
             MessageBox.Show("Global Label Groupe Name can't use space character !", "Global Label Groupe Name Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Check = False
+            SDTNameOK = False
         End If
 
         If Global_Label_Name.Text.IndexOf(" ") <> -1 Then
             Global_Label_Name.BackColor = Color.Yellow
             MessageBox.Show("Global Label Name can't use space character !", "Global Label Name Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Check = False
+            SDTNameOK = False
         End If
 
         'Check if area type is Hex or dec RX
@@ -228,34 +228,34 @@ L0:
             ' Option Compare Text makes these cases ignore case, so "x" matches "X".
             Case "X"
                 If FX5Calculation.Checked = False Then
-                    FinalAddrss_CellD_Valid = IsHex(RxStartAddress.Text)
-                    If FinalAddrss_CellD_Valid = False Then
+                    RxMappingOK = IsHex(RxStartAddress.Text)
+                    If RxMappingOK = False Then
                         RxStartAddress.BackColor = Color.Yellow
                         MessageBox.Show("Rx Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 Else
-                    ' With FX5 on, the octal result goes into CellH and CellD stays True. A bad
-                    ' octal value is then reported only by the octal message and is caught by the
+                    ' With FX5 on, the octal result goes into RxOctal and RxMappingOK stays True. A
+                    ' bad octal value is then reported only by the octal message and is caught by the
                     ' FX5 test further down.
                     If IsOctal(RxStartAddress.Text) = True Then
-                        FinalAddrss_CellH_Valid = True
-                        FinalAddrss_CellD_Valid = True
+                        RxOctal = True
+                        RxMappingOK = True
                     Else
-                        FinalAddrss_CellH_Valid = False
-                        FinalAddrss_CellD_Valid = True
+                        RxOctal = False
+                        RxMappingOK = True
                         RxStartAddress.BackColor = Color.Yellow
                         MessageBox.Show("Rx Area must be Octal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 End If
             Case "B", "W"
-                FinalAddrss_CellD_Valid = IsHex(RxStartAddress.Text)
-                If FinalAddrss_CellD_Valid = False Then
+                RxMappingOK = IsHex(RxStartAddress.Text)
+                If RxMappingOK = False Then
                     RxStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("Rx Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Case "M", "L", "D", "R", "ZR", "RD"
-                FinalAddrss_CellD_Valid = IsDec(RxStartAddress.Text)
-                If FinalAddrss_CellD_Valid = False Then
+                RxMappingOK = IsDec(RxStartAddress.Text)
+                If RxMappingOK = False Then
                     RxStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("Rx Area must be Decimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -266,31 +266,31 @@ L0:
         Select Case RyDeviceType.Text
             Case "Y"
                 If FX5Calculation.Checked = False Then
-                    FinalAddrss_CellE_Valid = IsHex(RyStartAddress.Text)
-                    If FinalAddrss_CellE_Valid = False Then
+                    RyMappingOK = IsHex(RyStartAddress.Text)
+                    If RyMappingOK = False Then
                         RyStartAddress.BackColor = Color.Yellow
                         MessageBox.Show("Ry Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 Else
                     If IsOctal(RyStartAddress.Text) = True Then
-                        FinalAddrss_CellI_Valid = True
-                        FinalAddrss_CellE_Valid = True
+                        RyOctal = True
+                        RyMappingOK = True
                     Else
-                        FinalAddrss_CellI_Valid = False
-                        FinalAddrss_CellE_Valid = True
+                        RyOctal = False
+                        RyMappingOK = True
                         RyStartAddress.BackColor = Color.Yellow
                         MessageBox.Show("Ry Area must be Octal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 End If
             Case "B", "W"
-                FinalAddrss_CellE_Valid = IsHex(RyStartAddress.Text)
-                If FinalAddrss_CellE_Valid = False Then
+                RyMappingOK = IsHex(RyStartAddress.Text)
+                If RyMappingOK = False Then
                     RyStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("Ry Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Case "M", "L", "D", "R", "ZR", "RD"
-                FinalAddrss_CellE_Valid = IsDec(RyStartAddress.Text)
-                If FinalAddrss_CellE_Valid = False Then
+                RyMappingOK = IsDec(RyStartAddress.Text)
+                If RyMappingOK = False Then
                     RyStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("Ry Area must be Decimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -300,14 +300,14 @@ L0:
         'Check if area type is Hex or dec RWr
         Select Case RWrDeviceType.Text
             Case "X", "Y", "B", "W"
-                FinalAddrss_CellK_Valid = IsHex(RWrStartAddress.Text)
-                If FinalAddrss_CellK_Valid = False Then
+                RWrMappingOK = IsHex(RWrStartAddress.Text)
+                If RWrMappingOK = False Then
                     RWrStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("RWr Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Case "M", "L", "D", "R", "ZR", "RD"
-                FinalAddrss_CellK_Valid = IsDec(RWrStartAddress.Text)
-                If FinalAddrss_CellK_Valid = False Then
+                RWrMappingOK = IsDec(RWrStartAddress.Text)
+                If RWrMappingOK = False Then
                     RWrStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("RWr Area must be Decimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -316,14 +316,14 @@ L0:
         'Check if area type is Hex or dec RWw
         Select Case RWwDeviceType.Text
             Case "X", "Y", "B", "W"
-                FinalAddrss_CellL_Valid = IsHex(RWwStartAddress.Text)
-                If FinalAddrss_CellL_Valid = False Then
+                RWwMappingOK = IsHex(RWwStartAddress.Text)
+                If RWwMappingOK = False Then
                     RWwStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("RWw Area must be Hexadecimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Case "M", "L", "D", "R", "ZR", "RD"
-                FinalAddrss_CellL_Valid = IsDec(RWwStartAddress.Text)
-                If FinalAddrss_CellL_Valid = False Then
+                RWwMappingOK = IsDec(RWwStartAddress.Text)
+                If RWwMappingOK = False Then
                     RWwStartAddress.BackColor = Color.Yellow
                     MessageBox.Show("RWw Area must be Decimal", "Device Type Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -331,11 +331,11 @@ L0:
         End Select
 
         ' Export continues only when all four start addresses and the three names passed.
-        If FinalAddrss_CellD_Valid = True And FinalAddrss_CellE_Valid = True And FinalAddrss_CellK_Valid = True And FinalAddrss_CellL_Valid = True And Check = True Then
+        If RxMappingOK = True And RyMappingOK = True And RWrMappingOK = True And RWwMappingOK = True And SDTNameOK = True Then
 
-            ' With FX5 on, CellH and CellI are set only in the "X" and "Y" cases. So FX5 export
-            ' needs Rx on X and Ry on Y; any other device type stops here with no message.
-            If FX5Calculation.Checked = False OrElse (FinalAddrss_CellH_Valid = True And FinalAddrss_CellI_Valid = True) Then
+            ' With FX5 on, RxOctal and RyOctal are set only in the "X" and "Y" cases. So FX5
+            ' export needs Rx on X and Ry on Y; any other device type stops here with no message.
+            If FX5Calculation.Checked = False OrElse (RxOctal = True And RyOctal = True) Then
 
                 ' Only the line number conversion below is reported as a line-number error.
                 On Error GoTo L0

@@ -18,7 +18,7 @@ Partial Public Class RefreshDataExport
         ' carries the machine's own offset, e.g. T14:05:09+01:00, written in the invariant culture.
         Dim str_TimeChanged As String = DateTime.Now.ToString("yyyy-MM-ddTHH:mm:sszzz", Globalization.CultureInfo.InvariantCulture)
 
-        ' This ends the structure data type whose opening text comes from HeaderStrucutre. It
+        ' This ends the structure data type whose opening text comes from HeaderStructure. It
         ' starts with that type's addData, so it has to follow "</baseType>", and its last line
         ' closes the dataType element.
         Dim str_Footer As String = "<addData>
@@ -30,7 +30,7 @@ Partial Public Class RefreshDataExport
 
         ' This holds the Status_Word1_Rx data type: 16 BOOL members numbered 1 to 16. In every
         ' type here, variableLineNumber runs from 1 up in declaration order.
-        Dim str_TimeStamp As String = " <dataType name=""Status_Word1_Rx"">
+        Dim str_SW1Rx As String = " <dataType name=""Status_Word1_Rx"">
         <baseType>
           <struct>
             <variable name=""Diagnostic_Alarm_Event_Notify"">
@@ -665,7 +665,7 @@ Partial Public Class RefreshDataExport
 
         ' This holds 4 DI bits, System_area0..3 and an 8-bit array, which is 4+4+8 = 16 bits for a
         ' four-point module.
-        Dim Dttp8 As String = "<dataType name=""NZ2FTS4_4D(E)_Process_Data"">
+        Dim Dttp_NZ2FTS4_4DE As String = "<dataType name=""NZ2FTS4_4D(E)_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DI0"">
@@ -773,7 +773,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds 8 DI bits and an 8-bit system array, 16 bits in total.
-        Dim Dttp7 As String = "<dataType name=""NZ2FTS3_8D(E)_Process_Data"">
+        Dim Dttp_NZ2FTS3_8DE As String = "<dataType name=""NZ2FTS3_8D(E)_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DI0"">
@@ -881,7 +881,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds 16 DI bits with no system area.
-        Dim Dttp6 As String = " <dataType name=""NZ2FTS1_16D(E)_Process_Data"">
+        Dim Dttp_NZ2FTS1_16DE As String = " <dataType name=""NZ2FTS1_16D(E)_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DI0"">
@@ -1054,7 +1054,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' It has the same 4+4+8 = 16 bit layout as the four-point digital input type.
-        Dim Dttp5 As String = "<dataType name=""NZ2FTS2-4A_Process_Data"">
+        Dim Dttp_NZ2FTS2_4A As String = "<dataType name=""NZ2FTS2-4A_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DI0"">
@@ -1162,7 +1162,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds 4 DO bits, System_area0..3 and an 8-bit array, 16 bits in total.
-        Dim Dttp151 As String = "<dataType name=""NZ2FTS4_4T(E)_Process_Data"">
+        Dim Dttp_NZ2FTS4_4TE As String = "<dataType name=""NZ2FTS4_4T(E)_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DO0"">
@@ -1270,7 +1270,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds 8 DO bits and an 8-bit system array, 16 bits in total.
-        Dim Dttp150 As String = "<dataType name=""NZ2FTS2_8T(E)_Process_Data"">
+        Dim Dttp_NZ2FTS2_8TE As String = "<dataType name=""NZ2FTS2_8T(E)_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DO0"">
@@ -1378,7 +1378,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds 16 DO bits with no system area.
-        Dim Dttp149 As String = "<dataType name=""NZ2FTS1_16T(E)_Process_Data"">
+        Dim Dttp_NZ2FTS1_16TE As String = "<dataType name=""NZ2FTS1_16T(E)_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DO0"">
@@ -1551,7 +1551,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' It has the same 4+4+8 = 16 bit layout as the four-point digital output type.
-        Dim Dttp216 As String = "<dataType name=""NZ2FTS3_4R_Process_Data"">
+        Dim Dttp_NZ2FTS3_4R As String = "<dataType name=""NZ2FTS3_4R_Process_Data"">
         <baseType>
           <struct>
             <variable name=""DO0"">
@@ -1659,7 +1659,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds one INT per channel, four in total.
-        Dim Dttp191 As String = " <dataType name=""NZ2FTS_60AD4_Process_Data"">
+        Dim Dttp_NZ2FTS_60AD4 As String = " <dataType name=""NZ2FTS_60AD4_Process_Data"">
         <baseType>
           <struct>
             <variable name=""AI0"">
@@ -1712,7 +1712,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds one INT per output channel, four in total.
-        Dim Dttp190 As String = "<dataType name=""NZ2FTS_60DA4_Process_Data"">
+        Dim Dttp_NZ2FTS_60DA4 As String = "<dataType name=""NZ2FTS_60DA4_Process_Data"">
         <baseType>
           <struct>
             <variable name=""AO0"">
@@ -1765,7 +1765,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds one INT per RTD channel, four in total.
-        Dim Dttp192 As String = "<dataType name=""NZ2FTS_60RD4_Process_Data"">
+        Dim Dttp_NZ2FTS_60RD4 As String = "<dataType name=""NZ2FTS_60RD4_Process_Data"">
         <baseType>
           <struct>
             <variable name=""RTD0"">
@@ -1817,7 +1817,7 @@ Partial Public Class RefreshDataExport
         </addData>
       </dataType>"
 
-        Dim Dttp193 As String = "<dataType name=""NZ2FTS_60RD4_Warning_Data"">
+        Dim Dttp_NZ2FTS_60RD4_Warning As String = "<dataType name=""NZ2FTS_60RD4_Warning_Data"">
         <baseType>
           <struct>
             <variable name=""Upper_limit_exceeded _channel 0"">
@@ -2000,7 +2000,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds one INT per thermocouple channel, four in total.
-        Dim Dttp194 As String = "<dataType name=""NZ2FTS_60TD4_Process_Data"">
+        Dim Dttp_NZ2FTS_60TD4 As String = "<dataType name=""NZ2FTS_60TD4_Process_Data"">
         <baseType>
           <struct>
             <variable name=""TC0_CH0"">
@@ -2052,7 +2052,7 @@ Partial Public Class RefreshDataExport
         </addData>
       </dataType>"
 
-        Dim Dttp195 As String = " <dataType name=""NZ2FTS_60TD4_Warning_Data"">
+        Dim Dttp_NZ2FTS_60TD4_Warning As String = " <dataType name=""NZ2FTS_60TD4_Warning_Data"">
         <baseType>
           <struct>
             <variable name=""Upper_limit_exceeded _channel 0"">
@@ -2234,7 +2234,7 @@ Partial Public Class RefreshDataExport
         </addData>
       </dataType>"
 
-        Dim Dttp196 As String = "<dataType name=""NZ2FTS_D62P2_Warning_Data"">
+        Dim Dttp_NZ2FTS_D62P2_Warning As String = "<dataType name=""NZ2FTS_D62P2_Warning_Data"">
         <baseType>
           <struct>
             <variable name=""System_Area1"">
@@ -2418,7 +2418,7 @@ Partial Public Class RefreshDataExport
 
         ' This holds two DINT counter values, then 16 status bits per counter: members 3..18 for
         ' counter 0 and 19..34 for counter 1.
-        Dim Dttp197 As String = "<dataType name=""NZ2FTS_D62P2_Process_Data_RWr"">
+        Dim Dttp_NZ2FTS_D62P2_RWr As String = "<dataType name=""NZ2FTS_D62P2_Process_Data_RWr"">
         <baseType>
           <struct>
             <variable name=""I_Counter0_I_CounterValue"">
@@ -2773,7 +2773,7 @@ Partial Public Class RefreshDataExport
         ' This holds two DINT comparison values, then one 16-bit control word per counter. The
         ' control word is 1+1+1+2+1+1+2+1+1+5 = 16 bits, in members 3..12 for counter 0 and 13..22
         ' for counter 1. An array member takes one member number but several bits.
-        Dim Dttp198 As String = "<dataType name=""NZ2FTS_D62P2_Process_Data_RWw"">
+        Dim Dttp_NZ2FTS_D62P2_RWw As String = "<dataType name=""NZ2FTS_D62P2_Process_Data_RWw"">
         <baseType>
           <struct>
             <variable name=""O_Counter0_Comparison_Value"">
@@ -3036,7 +3036,7 @@ Partial Public Class RefreshDataExport
       </dataType>"
 
         ' This holds one DINT encoder value followed by one WORD.
-        Dim Dttp199 As String = "<dataType name=""NZ2FTS_D66D1_Process_Data"">
+        Dim Dttp_NZ2FTS_D66D1 As String = "<dataType name=""NZ2FTS_D66D1_Process_Data"">
         <baseType>
           <struct>
             <variable name=""Encoder_Value"">
@@ -3068,7 +3068,7 @@ Partial Public Class RefreshDataExport
         </addData>
       </dataType>"
 
-        Dim Dttp200 As String = " <dataType name=""NZ2FT_C24_Status_Diag"">
+        Dim Dttp_NZ2FT_C24_Status_Diag As String = " <dataType name=""NZ2FT_C24_Status_Diag"">
         <baseType>
           <struct />
         </baseType>
@@ -3082,7 +3082,7 @@ Partial Public Class RefreshDataExport
         ' The bit part has two 8-bit groups. The status bits are 1+1+1+2+2+1 = 8, and the length
         ' bits are 4+2+1+1 = 8. Seven INT words of received data follow. The leading spaces in the
         ' literal are only whitespace between elements.
-        Dim Dttp201 As String = "      <dataType name=""NZ2FT_C24_Process_Data_RWr"">
+        Dim Dttp_NZ2FT_C24_RWr As String = "      <dataType name=""NZ2FT_C24_Process_Data_RWr"">
         <baseType>
           <struct>
             <variable name=""Status_Diag_DataInReceiveBuffer"">
@@ -3231,7 +3231,7 @@ Partial Public Class RefreshDataExport
 
         ' This holds 1+1+1+2+2+1 = 8 status bits and 4+4 = 8 length bits, then seven INT words to
         ' transmit. That is the same size as the receive side: 16 bits plus seven words.
-        Dim Dttp202 As String = "<dataType name=""NZ2FT_C24_Process_Data_RWw"">
+        Dim Dttp_NZ2FT_C24_RWw As String = "<dataType name=""NZ2FT_C24_Process_Data_RWw"">
         <baseType>
           <struct>
             <variable name=""Status_Diag_RXBUF_FLUSH"">
@@ -3445,7 +3445,7 @@ Partial Public Class RefreshDataExport
             Next i
             '----------
 
-            monfic.WriteLine(HeaderStrucutre(SDT_Name.Text))
+            monfic.WriteLine(HeaderStructure(SDT_Name.Text))
 
             'This part of the code gives the Header Station data's type for Rx , Ry , RWr , RWw
             '------------
@@ -3608,7 +3608,7 @@ Partial Public Class RefreshDataExport
 
             'End of the structures file
             monfic.WriteLine("</struct>")
-            ' This closes the struct opened by HeaderStrucutre. str_Footer then adds the
+            ' This closes the struct opened by HeaderStructure. str_Footer then adds the
             ' modification time and closes that dataType. Every member writer above must have run
             ' before these lines, and the data types below must come after them.
             monfic.WriteLine("</baseType>")
@@ -3622,20 +3622,20 @@ Partial Public Class RefreshDataExport
             If checkStatusRx = True Then
                 ' The Rx head station types are written once per export, under the same flag as
                 ' the Rx members, before the per-module types.
-                monfic.WriteLine(str_TimeStamp)
+                monfic.WriteLine(str_SW1Rx)
                 monfic.WriteLine(str_SASRx)
                 ' One data type is written per module type, at its first row in row order.
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS4_4DE" Or XmlModuleName = "NZ2FTS4_4D" Then
                         ' The E and non-E forms share one data type, whose name carries "(E)".
-                        If DataTypesWritten.Add(Dttp8) Then monfic.WriteLine(Dttp8)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS4_4DE) Then monfic.WriteLine(Dttp_NZ2FTS4_4DE)
                     ElseIf XmlModuleName = "NZ2FTS3_8DE" Or XmlModuleName = "NZ2FTS3_8D" Then
-                        If DataTypesWritten.Add(Dttp7) Then monfic.WriteLine(Dttp7)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS3_8DE) Then monfic.WriteLine(Dttp_NZ2FTS3_8DE)
                     ElseIf XmlModuleName = "NZ2FTS1_16DE" Or XmlModuleName = "NZ2FTS1_16D" Then
-                        If DataTypesWritten.Add(Dttp6) Then monfic.WriteLine(Dttp6)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS1_16DE) Then monfic.WriteLine(Dttp_NZ2FTS1_16DE)
                     ElseIf XmlModuleName = "NZ2FTS2_4A" Then
-                        If DataTypesWritten.Add(Dttp5) Then monfic.WriteLine(Dttp5)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS2_4A) Then monfic.WriteLine(Dttp_NZ2FTS2_4A)
                     End If
                 Next i
             End If
@@ -3645,13 +3645,13 @@ Partial Public Class RefreshDataExport
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS4_4TE" Or XmlModuleName = "NZ2FTS4_4T" Then
-                        If DataTypesWritten.Add(Dttp151) Then monfic.WriteLine(Dttp151)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS4_4TE) Then monfic.WriteLine(Dttp_NZ2FTS4_4TE)
                     ElseIf XmlModuleName = "NZ2FTS2_8TE" Or XmlModuleName = "NZ2FTS2_8T" Then
-                        If DataTypesWritten.Add(Dttp150) Then monfic.WriteLine(Dttp150)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS2_8TE) Then monfic.WriteLine(Dttp_NZ2FTS2_8TE)
                     ElseIf XmlModuleName = "NZ2FTS1_16TE" Or XmlModuleName = "NZ2FTS1_16T" Then
-                        If DataTypesWritten.Add(Dttp149) Then monfic.WriteLine(Dttp149)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS1_16TE) Then monfic.WriteLine(Dttp_NZ2FTS1_16TE)
                     ElseIf XmlModuleName = "NZ2FTS3_4R" Then
-                        If DataTypesWritten.Add(Dttp216) Then monfic.WriteLine(Dttp216)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS3_4R) Then monfic.WriteLine(Dttp_NZ2FTS3_4R)
                     End If
                 Next i
             End If
@@ -3673,21 +3673,21 @@ Partial Public Class RefreshDataExport
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS_60AD4" Then
-                        If DataTypesWritten.Add(Dttp191) Then monfic.WriteLine(Dttp191)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS_60AD4) Then monfic.WriteLine(Dttp_NZ2FTS_60AD4)
                     ElseIf XmlModuleName = "NZ2FTS_60RD4" Then
-                        If DataTypesWritten.Add(Dttp192) Then monfic.WriteLine(Dttp192)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS_60RD4) Then monfic.WriteLine(Dttp_NZ2FTS_60RD4)
                     ElseIf XmlModuleName = "NZ2FTS_60TD4" Then
-                        If DataTypesWritten.Add(Dttp194) Then monfic.WriteLine(Dttp194)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS_60TD4) Then monfic.WriteLine(Dttp_NZ2FTS_60TD4)
                     ElseIf XmlModuleName = "NZ2FTS_D62P2" Then
                         ' Only the read type of NZ2FTS_D62P2 is written here. Its write type is
                         ' written in the RWw block.
-                        If DataTypesWritten.Add(Dttp197) Then monfic.WriteLine(Dttp197)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS_D62P2_RWr) Then monfic.WriteLine(Dttp_NZ2FTS_D62P2_RWr)
                     ElseIf XmlModuleName = "NZ2FTS_D66D1" Then
-                        If DataTypesWritten.Add(Dttp199) Then monfic.WriteLine(Dttp199)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS_D66D1) Then monfic.WriteLine(Dttp_NZ2FTS_D66D1)
                     ElseIf XmlModuleName = "NZ2FT_C24" Then
                         ' Only the read type of NZ2FT_C24 is written here. Its write type is
                         ' written in the RWw block.
-                        If DataTypesWritten.Add(Dttp201) Then monfic.WriteLine(Dttp201)
+                        If DataTypesWritten.Add(Dttp_NZ2FT_C24_RWr) Then monfic.WriteLine(Dttp_NZ2FT_C24_RWr)
                     End If
                 Next i
             End If
@@ -3699,11 +3699,11 @@ Partial Public Class RefreshDataExport
                 For i = 1 To SliceIO_Main.ModuleInfo.Rows.Count - 1
                     Dim XmlModuleName As String = SliceIO_Main.Module_Selected(i).XML_Name
                     If XmlModuleName = "NZ2FTS_60DA4" Then
-                        If DataTypesWritten.Add(Dttp190) Then monfic.WriteLine(Dttp190)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS_60DA4) Then monfic.WriteLine(Dttp_NZ2FTS_60DA4)
                     ElseIf XmlModuleName = "NZ2FTS_D62P2" Then
-                        If DataTypesWritten.Add(Dttp198) Then monfic.WriteLine(Dttp198)
+                        If DataTypesWritten.Add(Dttp_NZ2FTS_D62P2_RWw) Then monfic.WriteLine(Dttp_NZ2FTS_D62P2_RWw)
                     ElseIf XmlModuleName = "NZ2FT_C24" Then
-                        If DataTypesWritten.Add(Dttp202) Then monfic.WriteLine(Dttp202)
+                        If DataTypesWritten.Add(Dttp_NZ2FT_C24_RWw) Then monfic.WriteLine(Dttp_NZ2FT_C24_RWw)
                     End If
                 Next i
             End If

@@ -355,7 +355,7 @@ Partial Public Class RefreshDataExport
     ''' elements are left open for the caller to fill with members and close in reverse order.
     ''' Structure_Name goes in without escaping, so a quote, &lt; or &amp; in it breaks the XML.
     ''' </summary>
-    Private Function HeaderStrucutre(ByVal Structure_Name As String) As String
+    Private Function HeaderStructure(ByVal Structure_Name As String) As String
 
         Return "<?xml version=""1.0"" encoding=""unicode""?>
 <project xmlns:xsi="" http://www.w3.org/2001/XMLSchema-instance"" xmlns:xsd=""http://www.w3.org/2001/XMLSchema"" xmlns=""http://www.plcopen.org/xml/tc6_0201"">
