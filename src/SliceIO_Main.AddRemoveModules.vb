@@ -19,11 +19,11 @@ Partial Public Class SliceIO_Main
 
     Private Sub Ajout_Module()
 
-        Dim Module_Position As Module_Consumption
+        Dim Module_select As Module_Consumption
 
         ' Updates NetWork size
-        Module_Position = Module_Type(lvi)
-        Module_Position.Complete_Designation = Module_Position.Module_Name & " (" & Module_Position.Module_Designation & ")"
+        Module_select = Catalogue_Module(lvi)
+        Module_select.Complete_Designation = Module_select.Module_Name & " (" & Module_select.Module_Designation & ")"
 
         ' List indexes 0 to 5 are head modules. Indexes 6 and above are I/O modules appended after
         ' the head.
@@ -89,24 +89,24 @@ Partial Public Class SliceIO_Main
 
         If lvi < 6 Then
 
-            TOOLTIP_Header.SetToolTip(PictureBoxHeader, Module_Position.Complete_Designation)
+            TOOLTIP_Header.SetToolTip(PictureBoxHeader, Module_select.Complete_Designation)
 
             ' The first head adds row 0. A later head overwrites row 0 in place, so the I/O rows
             ' keep their positions.
             If (ModuleInfo.Rows.Count = 0) Then
                 ' Ajout du nouveau module
-                ModuleInfo.Rows.Add(Module_Position.Article_Number, Module_Position.Module_Name, Module_Position.Module_Designation,
-                                Calcul_Conso_ModuleV2_Inputs(Module_Position, Module_Position.Module_Type, 1), Calcul_Conso_ModuleV2_Outputs(Module_Position, Module_Position.Module_Type, 1))
+                ModuleInfo.Rows.Add(Module_select.Article_Number, Module_select.Module_Name, Module_select.Module_Designation,
+                                Calcul_Conso_ModuleV2_Inputs(Module_select, Module_select.Module_Type, 1), Calcul_Conso_ModuleV2_Outputs(Module_select, Module_select.Module_Type, 1))
             Else
-                ModuleInfo.Rows(0).Cells(0).Value = Module_Position.Article_Number ' Insertion of values for module
-                ModuleInfo.Rows(0).Cells(1).Value = Module_Position.Module_Name
-                ModuleInfo.Rows(0).Cells(2).Value = Module_Position.Module_Designation
+                ModuleInfo.Rows(0).Cells(0).Value = Module_select.Article_Number ' Insertion of values for module
+                ModuleInfo.Rows(0).Cells(1).Value = Module_select.Module_Name
+                ModuleInfo.Rows(0).Cells(2).Value = Module_select.Module_Designation
                 ' Calculated with the head's own type, as for the first head.
-                ModuleInfo.Rows(0).Cells(3).Value = Calcul_Conso_ModuleV2_Inputs(Module_Position, Module_Position.Module_Type, 1)
-                ModuleInfo.Rows(0).Cells(4).Value = Calcul_Conso_ModuleV2_Outputs(Module_Position, Module_Position.Module_Type, 1)
+                ModuleInfo.Rows(0).Cells(3).Value = Calcul_Conso_ModuleV2_Inputs(Module_select, Module_select.Module_Type, 1)
+                ModuleInfo.Rows(0).Cells(4).Value = Calcul_Conso_ModuleV2_Outputs(Module_select, Module_select.Module_Type, 1)
             End If
 
-            LabelHeader.Text = Module_Position.Module_Name
+            LabelHeader.Text = Module_select.Module_Name
             ' The head row is fully read-only, column 5 included.
             ModuleInfo.Item(0, 0).ReadOnly = True
             ModuleInfo.Item(1, 0).ReadOnly = True
@@ -121,8 +121,8 @@ Partial Public Class SliceIO_Main
         If lvi > 5 Then
 
             If ModuleInfo.Rows.Count > 0 Then
-                ModuleInfo.Rows.Add(Module_Position.Article_Number, Module_Position.Module_Name, Module_Position.Module_Designation,
-                                Calcul_Conso_ModuleV2_Inputs(Module_Position, Module_Position.Module_Type, 1), Calcul_Conso_ModuleV2_Outputs(Module_Position, Module_Position.Module_Type, 1))
+                ModuleInfo.Rows.Add(Module_select.Article_Number, Module_select.Module_Name, Module_select.Module_Designation,
+                                Calcul_Conso_ModuleV2_Inputs(Module_select, Module_select.Module_Type, 1), Calcul_Conso_ModuleV2_Outputs(Module_select, Module_select.Module_Type, 1))
 
                 ' Must run before Compteur_Module is incremented. The image slot is the I/O
                 ' module's zero-based index, and its grid row is that index plus one because row 0
@@ -140,19 +140,19 @@ Partial Public Class SliceIO_Main
 
                 ' These are types whose output current is always 0 in
                 ' Calcul_Conso_ModuleV2_Outputs, so their output column is locked.
-                If (Module_Position.Module_Type = 1) Or (Module_Position.Module_Type = 3) Or (Module_Position.Module_Type = 4) Or (Module_Position.Module_Type = 5) Then 'Bus cycle, Gateway, Bus Terminal
+                If (Module_select.Module_Type = 1) Or (Module_select.Module_Type = 3) Or (Module_select.Module_Type = 4) Or (Module_select.Module_Type = 5) Then 'Bus cycle, Gateway, Bus Terminal
                     ModuleInfo.Item(4, Compteur_Module).ReadOnly = True
                     ModuleInfo.Item(4, Compteur_Module).Style.BackColor = Color.LightGray
                 End If
 
                 ' Output and power-out types get their input column locked.
-                If (Module_Position.Module_Type = 2) Or (Module_Position.Module_Type = 6) Then ' Output and Power out Module
+                If (Module_select.Module_Type = 2) Or (Module_select.Module_Type = 6) Then ' Output and Power out Module
                     ModuleInfo.Item(3, Compteur_Module).ReadOnly = True
                     ModuleInfo.Item(3, Compteur_Module).Style.BackColor = Color.LightGray
                 End If
 
                 ' Bouton detailed installation possible --> Output VS Power Out - Inputs VS Power in
-                If Module_Position.Module_Name = "NZ2FTPDI" Or Module_Position.Module_Name = "NZ2FTPDO" Then
+                If Module_select.Module_Name = "NZ2FTPDI" Or Module_select.Module_Name = "NZ2FTPDO" Then
                     ModuleInfo.Item(3, Compteur_Module).ReadOnly = True
                     ModuleInfo.Item(3, Compteur_Module).Style.BackColor = Color.LightGray
                     ModuleInfo.Item(4, Compteur_Module).ReadOnly = True
@@ -210,7 +210,7 @@ Partial Public Class SliceIO_Main
 
         ' Reads the field lvi, so this must be called while lvi still holds the dropped item's
         ' index.
-        Module_select = Module_Type(lvi)
+        Module_select = Catalogue_Module(lvi)
         Taille.Width = 22
         Taille.Height = 183
         grille(Emplacement) = New PictureBox
@@ -225,7 +225,7 @@ Partial Public Class SliceIO_Main
         ' The resource name is the module name plus "_module". If no such resource exists,
         ' GetObject returns Nothing and the image stays empty.
         imageName = Module_select.Module_Name & "_module"
-        grille(Emplacement).Image = CType(My.Resources.ResourceManager.GetObject(imageName), Image)
+        grille(Emplacement).Image = My.Resources.ResourceManager.GetObject(imageName)
         ' Ajout d'un tooltip sur chaque images de modules
         Module_select.Complete_Designation = Module_select.Module_Name & " (" & Module_select.Module_Designation & ")"
         TOOLTIP_Module.SetToolTip(grille(Emplacement), Module_select.Complete_Designation)
@@ -251,7 +251,7 @@ Partial Public Class SliceIO_Main
 
     Private Sub Grille_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
         Dim cur_Grille As PictureBox
-        cur_Grille = CType(sender, PictureBox)
+        cur_Grille = sender
         ' The index in grille is the I/O module's slot. Remove_Module_Image and Module_Info_BP
         ' both use it, and the grid row is this value plus one.
         Index_Module = Array.IndexOf(grille, cur_Grille)
@@ -299,126 +299,126 @@ Partial Public Class SliceIO_Main
     ''' <summary>
     ''' Maps a list index to its module record. An index outside 0 to 28 returns NO_MODULE.
     ''' </summary>
-    Private Function Module_Type(Position As Integer) As Module_Consumption
+    Private Function Catalogue_Module(Position As Integer) As Module_Consumption
         ' create module according to it type
-        Module_Type = NO_MODULE
+        Catalogue_Module = NO_MODULE
         Select Case Position
 
             Case 0
 
-                Module_Type = NZ2FT_PBV
+                Catalogue_Module = NZ2FT_PBV
 
             Case 1
 
-                Module_Type = NZ2FT_MT
+                Catalogue_Module = NZ2FT_MT
 
             Case 2
 
-                Module_Type = NZ2FT_EIP
+                Catalogue_Module = NZ2FT_EIP
 
             Case 3
 
-                Module_Type = NZ2FT_GN
+                Catalogue_Module = NZ2FT_GN
 
             Case 4
 
-                Module_Type = NZ2FT_PN
+                Catalogue_Module = NZ2FT_PN
 
             Case 5
 
-                Module_Type = NZ2FT_BT
+                Catalogue_Module = NZ2FT_BT
 
             Case 6
 
-                Module_Type = NZ2FTS4_4DE
+                Catalogue_Module = NZ2FTS4_4DE
 
             Case 7
 
-                Module_Type = NZ2FTS3_8DE
+                Catalogue_Module = NZ2FTS3_8DE
 
             Case 8
 
-                Module_Type = NZ2FTS1_16DE
+                Catalogue_Module = NZ2FTS1_16DE
 
             Case 9
 
-                Module_Type = NZ2FTS4_4TE
+                Catalogue_Module = NZ2FTS4_4TE
 
             Case 10
 
-                Module_Type = NZ2FTS2_8TE
+                Catalogue_Module = NZ2FTS2_8TE
 
             Case 11
 
-                Module_Type = NZ2FTS1_16TE
+                Catalogue_Module = NZ2FTS1_16TE
 
             Case 12
 
-                Module_Type = NZ2FTS_60AD4
+                Catalogue_Module = NZ2FTS_60AD4
 
             Case 13
 
-                Module_Type = NZ2FTS_60DA4
+                Catalogue_Module = NZ2FTS_60DA4
 
             Case 14
 
-                Module_Type = NZ2FTS_60RD4
+                Catalogue_Module = NZ2FTS_60RD4
 
             Case 15
 
-                Module_Type = NZ2FTS_D62P2
+                Catalogue_Module = NZ2FTS_D62P2
 
             Case 16
 
-                Module_Type = NZ2FTS_D66D1
+                Catalogue_Module = NZ2FTS_D66D1
 
             Case 17
 
-                Module_Type = NZ2FTPDI
+                Catalogue_Module = NZ2FTPDI
 
             Case 18
 
-                Module_Type = NZ2FTPDO
+                Catalogue_Module = NZ2FTPDO
 
             Case 19
 
-                Module_Type = NZ2FTS2_4A
+                Catalogue_Module = NZ2FTS2_4A
 
             Case 20
 
-                Module_Type = NZ2FTS4_4D
+                Catalogue_Module = NZ2FTS4_4D
 
             Case 21
 
-                Module_Type = NZ2FTS3_8D
+                Catalogue_Module = NZ2FTS3_8D
 
             Case 22
 
-                Module_Type = NZ2FTS1_16D
+                Catalogue_Module = NZ2FTS1_16D
 
             Case 23
 
-                Module_Type = NZ2FTS4_4T
+                Catalogue_Module = NZ2FTS4_4T
 
             Case 24
 
-                Module_Type = NZ2FTS2_8T
+                Catalogue_Module = NZ2FTS2_8T
 
             Case 25
 
-                Module_Type = NZ2FTS1_16T
+                Catalogue_Module = NZ2FTS1_16T
 
             Case 26
 
-                Module_Type = NZ2FTS3_4R
+                Catalogue_Module = NZ2FTS3_4R
 
             Case 27
 
-                Module_Type = NZ2FTS_60TD4
+                Catalogue_Module = NZ2FTS_60TD4
 
             Case 28
 
-                Module_Type = NZ2FT_C24
+                Catalogue_Module = NZ2FT_C24
 
         End Select
 
@@ -466,22 +466,22 @@ Partial Public Class SliceIO_Main
     ''' here. Type 5 with I_sys 10, I_in 20 and I_s 5 gives 10 + 20 + 5 = 35. A type outside 0 to 6
     ''' returns 0.
     ''' </summary>
-    Private Function Calcul_Conso_ModuleV2_Inputs(ModuleName As Module_Consumption, Type As Integer, g As Integer) As Integer
+    Private Function Calcul_Conso_ModuleV2_Inputs(ModuleData As Module_Consumption, Type As Integer, g As Integer) As Integer
         Select Case Type
             Case 0      'fixation sur rail / It's go with Case in the sub
-                Calcul_Conso_ModuleV2_Inputs = ModuleName.I_sys
+                Calcul_Conso_ModuleV2_Inputs = ModuleData.I_sys
             Case 1      'Bus Cycle
-                Calcul_Conso_ModuleV2_Inputs = ModuleName.I_sys + ModuleName.I_in + (ModuleName.I_s * g)
+                Calcul_Conso_ModuleV2_Inputs = ModuleData.I_sys + ModuleData.I_in + (ModuleData.I_s * g)
             Case 2      'Interface
-                Calcul_Conso_ModuleV2_Inputs = ModuleName.I_sys + ModuleName.I_in + (ModuleName.I_s * g)
+                Calcul_Conso_ModuleV2_Inputs = ModuleData.I_sys + ModuleData.I_in + (ModuleData.I_s * g)
             Case 3      'Gateway
-                Calcul_Conso_ModuleV2_Inputs = ModuleName.I_sys
+                Calcul_Conso_ModuleV2_Inputs = ModuleData.I_sys
             Case 4      'Bus terminal
-                Calcul_Conso_ModuleV2_Inputs = ModuleName.I_sys 'for first and endplate: return to 0 out
+                Calcul_Conso_ModuleV2_Inputs = ModuleData.I_sys 'for first and endplate: return to 0 out
             Case 5      'Input
-                Calcul_Conso_ModuleV2_Inputs = ModuleName.I_sys + ModuleName.I_in + (ModuleName.I_s * g)
+                Calcul_Conso_ModuleV2_Inputs = ModuleData.I_sys + ModuleData.I_in + (ModuleData.I_s * g)
             Case 6      'Power IO
-                Calcul_Conso_ModuleV2_Inputs = ModuleName.I_sys + ModuleName.I_in + (ModuleName.I_s * g)
+                Calcul_Conso_ModuleV2_Inputs = ModuleData.I_sys + ModuleData.I_in + (ModuleData.I_s * g)
         End Select
 
     End Function
@@ -508,14 +508,14 @@ Partial Public Class SliceIO_Main
     ''' g. For example, I_out 15 and I_l 100 give 115. Every other type, including types outside 0
     ''' to 6, returns 0.
     ''' </summary>
-    Private Function Calcul_Conso_ModuleV2_Outputs(ModuleName As Module_Consumption, Type As Integer, g As Integer) As Integer
+    Private Function Calcul_Conso_ModuleV2_Outputs(ModuleData As Module_Consumption, Type As Integer, g As Integer) As Integer
         Select Case Type
             Case 0      'fixation sur rail
                 Calcul_Conso_ModuleV2_Outputs = 0
             Case 1      'Bus Cycle
                 Calcul_Conso_ModuleV2_Outputs = 0
             Case 2      'Interface
-                Calcul_Conso_ModuleV2_Outputs = ModuleName.I_out + (ModuleName.I_l * g)
+                Calcul_Conso_ModuleV2_Outputs = ModuleData.I_out + (ModuleData.I_l * g)
             Case 3      'Gateway
                 Calcul_Conso_ModuleV2_Outputs = 0
             Case 4      'Bus terminal 
@@ -523,7 +523,7 @@ Partial Public Class SliceIO_Main
             Case 5      'Input
                 Calcul_Conso_ModuleV2_Outputs = 0
             Case 6      'Power Out(Output)
-                Calcul_Conso_ModuleV2_Outputs = ModuleName.I_out + (ModuleName.I_l * g)
+                Calcul_Conso_ModuleV2_Outputs = ModuleData.I_out + (ModuleData.I_l * g)
         End Select
 
     End Function
@@ -541,42 +541,42 @@ Partial Public Class SliceIO_Main
         Dim Slice_length As Single = 71.5 '(5 size and 65 length)
         Dim data_product() As Product_Information
         On Error GoTo Erreur 'affichage d'un message si erreur
-        Dim Maison As New IO.StreamWriter(Fichier, False)
+        Dim hWriter As New IO.StreamWriter(Fichier, False)
 
-        Maison.WriteLine("POSITION;" & "DESIGNATION;" & "DESCRIPTION")
+        hWriter.WriteLine("POSITION;" & "DESIGNATION;" & "DESCRIPTION")
 
         For x = 0 To ModuleInfo.Rows.Count - 1
             ' Position 0 is the head module.
-            Maison.WriteLine(x.ToString & ";" & ModuleInfo.Rows(x).Cells(1).Value & ";" & ModuleInfo.Rows(x).Cells(2).Value)
+            hWriter.WriteLine(x & ";" & ModuleInfo.Rows(x).Cells(1).Value & ";" & ModuleInfo.Rows(x).Cells(2).Value)
             ' Every row adds 11.5, the head row included, and 11.5 is subtracted once when
             ' written. The result is 71.5 plus 11.5 per I/O module, so a head with three modules
             ' gives 106 mm.
             Slice_length = Slice_length + 11.5
         Next
-        Maison.WriteLine()
+        hWriter.WriteLine()
         If ModuleInfo.Rows.Count > 1 Then
             ' The head row is not counted.
-            Maison.WriteLine(";;;Total of modules: " & CStr(ModuleInfo.Rows.Count - 1))
+            hWriter.WriteLine(";;;Total of modules: " & ModuleInfo.Rows.Count - 1)
         Else
-            Maison.WriteLine(";;;Total of modules: 0")
+            hWriter.WriteLine(";;;Total of modules: 0")
         End If
 
-        Maison.WriteLine(";;;Total Lenght (including End bracket and End plate): " & CStr(Slice_length - 11.5) & " mm")
-        Maison.WriteLine("") 'Empty line
+        hWriter.WriteLine(";;;Total Lenght (including End bracket and End plate): " & Slice_length - 11.5 & " mm")
+        hWriter.WriteLine("") 'Empty line
 
         ' Option Compare Text makes this match case-insensitive. On an empty grid Rows(0) fails
         ' and execution jumps to Erreur after the earlier lines have been written.
         If ModuleInfo.Rows(0).Cells(1).Value = "NZ2FT-BT" Then
-            Maison.WriteLine(";;;" & StationOccuped_TXT.Text)
-            Maison.WriteLine(";;;" & Expended_Cycle_TXT.Text)
-            Maison.WriteLine("") 'Empty line
+            hWriter.WriteLine(";;;" & StationOccuped_TXT.Text)
+            hWriter.WriteLine(";;;" & Expended_Cycle_TXT.Text)
+            hWriter.WriteLine("") 'Empty line
         End If
-        Maison.WriteLine()
-        Maison.WriteLine()
-        Maison.WriteLine()
-        Maison.WriteLine("Total Of Modules :")
-        Maison.WriteLine()
-        Maison.WriteLine("ARTICLE NUMBER" & ";" & "DESIGNATION" & ";" & "QUANTITY")
+        hWriter.WriteLine()
+        hWriter.WriteLine()
+        hWriter.WriteLine()
+        hWriter.WriteLine("Total Of Modules :")
+        hWriter.WriteLine()
+        hWriter.WriteLine("ARTICLE NUMBER" & ";" & "DESIGNATION" & ";" & "QUANTITY")
 
         ReDim data_product(ModuleInfo.Rows.Count)
 
@@ -586,19 +586,19 @@ Partial Public Class SliceIO_Main
         ' many entries. Entries with zero quantity are skipped.
         For i = 0 To ModuleInfo.Rows.Count - 1
             If data_product(i).Quantity > 0 Then
-                Maison.WriteLine(data_product(i).Article_Number.ToString & ";" & data_product(i).Module_Name.ToString & ";" & data_product(i).Quantity.ToString) 'write in the file
+                hWriter.WriteLine(data_product(i).Article_Number & ";" & data_product(i).Module_Name & ";" & data_product(i).Quantity) 'write in the file
             End If
         Next
-        Maison.WriteLine()
-        Maison.WriteLine()
-        Maison.WriteLine(";;;This file was created using Slice I/O Configurator Software")
-        Maison.Close()
+        hWriter.WriteLine()
+        hWriter.WriteLine()
+        hWriter.WriteLine(";;;This file was created using Slice I/O Configurator Software")
+        hWriter.Close()
         MsgBox("File saved !", MsgBoxStyle.Information) 'Display a message when file is created
         Exit Sub
 
 Erreur:
         ' Releases the file when the error came after it was opened.
-        If Maison IsNot Nothing Then Maison.Close()
+        If hWriter IsNot Nothing Then hWriter.Close()
         MsgBox("Erreur during save", vbCritical, "Error") 'display a message when error and Interupt the sub
     End Sub
 
@@ -606,7 +606,7 @@ Erreur:
         Creation_Zone()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub ManualToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ManualToolStripMenuItem.Click
 
         Dim filename As String
         ' The manual is expected next to the executable. Process.Start opens it with the

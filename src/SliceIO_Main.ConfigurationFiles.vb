@@ -131,9 +131,9 @@ ErrorHandler:
         Msg_Info_Open = " INFORMATION : " & vbNewLine & vbNewLine
         If ListFile.Count = 2 Then
             ' Count minus one leaves out the head line.
-            Msg_Info_Open = Msg_Info_Open & CStr(ListFile.Count - 1) & " module has been added on the configuration"
+            Msg_Info_Open = Msg_Info_Open & ListFile.Count - 1 & " module has been added on the configuration"
         Else
-            Msg_Info_Open = Msg_Info_Open & CStr(ListFile.Count - 1) & " modules have been added on the configuration"
+            Msg_Info_Open = Msg_Info_Open & ListFile.Count - 1 & " modules have been added on the configuration"
         End If
 
         ' The file must start with a head line. A slice line only adds a row when the grid already
@@ -179,11 +179,11 @@ ErrorHandler:
         RefreshDataExport.ShowDialog(Me)
 
     End Sub
-    Private Function Read_LVI(STR_Article_Number As String) As Integer
+    Private Function Read_LVI(STR_Module_Name As String) As Integer
         Read_LVI = 0
         ' Option Compare Text makes these Case matches case-insensitive. Indexes 0 to 5 are heads
         ' and 6 and up are slices, which is the split Ajout_Module relies on.
-        Select Case STR_Article_Number
+        Select Case STR_Module_Name
             Case "NZ2FT-PBV"
                 Read_LVI = 0
             Case "NZ2FT-MT"
@@ -254,7 +254,7 @@ ErrorHandler:
     Private Sub Ajout_Module(mylvi As Integer)
         Dim ModuleFile As Module_Consumption
 
-        ModuleFile = Module_Type(mylvi)
+        ModuleFile = Catalogue_Module(mylvi)
         ModuleFile.Complete_Designation = ModuleFile.Module_Name & " (" & ModuleFile.Module_Designation & ")"
 
         Select Case mylvi
@@ -337,7 +337,7 @@ ErrorHandler:
                 ModuleInfo.Rows.Add(ModuleFile.Article_Number, ModuleFile.Module_Name, ModuleFile.Module_Designation, Calcul_Conso_ModuleV2_Inputs(ModuleFile, ModuleFile.Module_Type, 1), Calcul_Conso_ModuleV2_Outputs(ModuleFile, ModuleFile.Module_Type, 1))
                 ' Compteur_Module is read before the increment, so picture slots start at 0. After
                 ' the increment it equals the new row's index, because the head holds row 0.
-                Add_Module_Image2(Emplacement_Module_X, PictureBoxHeader.Location.Y, Compteur_Module, mylvi)
+                Add_Module_Image(Emplacement_Module_X, PictureBoxHeader.Location.Y, Compteur_Module, mylvi)
                 Compteur_Module = Compteur_Module + 1
                 Emplacement_Module_X = Emplacement_Module_X + 20
                 ModuleInfo.Item(0, Compteur_Module).ReadOnly = True
@@ -416,14 +416,14 @@ ErrorHandler:
         End If
     End Sub
 
-    Public Sub Add_Module_Image2(X As Integer, Y As Integer, Emplacement As Integer, lvi2 As Integer)
+    Public Sub Add_Module_Image(X As Integer, Y As Integer, Emplacement As Integer, mylvi As Integer)
         Dim ModuleFile As Module_Consumption
         Dim MyImage As String
         Dim TxtConsumption As String
         Dim NewSize As Size
         Dim NewLocation As Point
 
-        ModuleFile = Module_Type(lvi2)
+        ModuleFile = Catalogue_Module(mylvi)
 
         ' Pictures are 22 px wide but placed 20 px apart (Emplacement_Module_X step), so
         ' neighbouring slices overlap by 2 px.
@@ -447,7 +447,7 @@ ErrorHandler:
 
         ' The resource name is the module name plus "_module". GetObject returns Nothing for a
         ' name not in the resources, leaving the picture empty.
-        grille(Emplacement).Image = My.Resources.ResourceManager.GetObject((MyImage))
+        grille(Emplacement).Image = My.Resources.ResourceManager.GetObject(MyImage)
         ModuleFile.Complete_Designation = ModuleFile.Module_Name & " (" & ModuleFile.Module_Designation & ")"
 
         TOOLTIP_Module.SetToolTip(grille(Emplacement), ModuleFile.Complete_Designation)

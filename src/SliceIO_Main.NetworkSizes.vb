@@ -44,10 +44,10 @@ Partial Public Class SliceIO_Main
     ''' that the first one blocked.
     ''' </summary>
     Private Sub TextBox_keyPress(sender As Object, e As KeyPressEventArgs)
-        If Not Char.IsDigit(CStr(e.KeyChar)) Then
+        If Not Char.IsDigit(e.KeyChar) Then
             e.Handled = True
         End If
-        If Char.IsControl(CStr(e.KeyChar)) Then
+        If Char.IsControl(e.KeyChar) Then
             e.Handled = False
         End If
     End Sub
@@ -284,11 +284,11 @@ Partial Public Class SliceIO_Main
                     ' least one row has a nonzero Module_Type_TSN. A single row always disables
                     ' it.
                     If ModuleInfo.Rows.Count > 1 Then
-                        Dim test As Boolean = False
+                        Dim TSN_Module_Found As Boolean = False
                         For Ligne = 0 To ModuleInfo.Rows.Count - 1 Step 1
-                            If Not MODULE_Tab(Ligne).Module_Type_TSN = 0 Then test = True
+                            If Not MODULE_Tab(Ligne).Module_Type_TSN = 0 Then TSN_Module_Found = True
                         Next
-                        ExportCCLinkToGXWork3ToolStripMenuItem.Enabled = test
+                        ExportCCLinkToGXWork3ToolStripMenuItem.Enabled = TSN_Module_Found
                     Else
                         ExportCCLinkToGXWork3ToolStripMenuItem.Enabled = False
                     End If
@@ -427,11 +427,11 @@ Partial Public Class SliceIO_Main
                     ' The export rule is the same as for NZ2FT-GN and is keyed on Module_Type_TSN,
                     ' while the overhead pass below reads Module_Type_BT.
                     If ModuleInfo.Rows.Count > 1 Then
-                        Dim test As Boolean = False
+                        Dim TSN_Module_Found As Boolean = False
                         For Ligne = 0 To ModuleInfo.Rows.Count - 1 Step 1
-                            If Not MODULE_Tab(Ligne).Module_Type_TSN = 0 Then test = True
+                            If Not MODULE_Tab(Ligne).Module_Type_TSN = 0 Then TSN_Module_Found = True
                         Next
-                        ExportCCLinkToGXWork3ToolStripMenuItem.Enabled = test
+                        ExportCCLinkToGXWork3ToolStripMenuItem.Enabled = TSN_Module_Found
                     Else
                         ExportCCLinkToGXWork3ToolStripMenuItem.Enabled = False
                     End If

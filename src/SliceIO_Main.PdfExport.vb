@@ -17,20 +17,20 @@ Partial Public Class SliceIO_Main
         MyDocument.Info.Author = "Contoso Automation Ltd"
         MyDocument.Info.Subject = "Performed with Slice IO Configurator Software"
 
-        Dim page1 As PdfSharp.Pdf.PdfPage = MyDocument.AddPage()
-        Dim gr As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page1)
+        Dim page As PdfSharp.Pdf.PdfPage = MyDocument.AddPage()
+        Dim gr As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
 
         Dim MyStream As MemoryStream = New MemoryStream()
         My.Resources.LOGO_SolreRex.Save(MyStream, Imaging.ImageFormat.Png)
-        Dim parx As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(MyStream)
+        Dim logo As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(MyStream)
 
         ' Drawn at one sixteenth of the bitmap's pixel size.
-        gr.DrawImage(parx, New PdfSharp.Drawing.XRect(15, 10, (My.Resources.LOGO_SolreRex.Width) / 16, (My.Resources.LOGO_SolreRex.Height) / 16))
+        gr.DrawImage(logo, New PdfSharp.Drawing.XRect(15, 10, (My.Resources.LOGO_SolreRex.Width) / 16, (My.Resources.LOGO_SolreRex.Height) / 16))
 
         '####################################################
 
         Dim Font As New PdfSharp.Drawing.XFont("Verdana", 20, PdfSharp.Drawing.XFontStyle.BoldItalic)
-        gr.DrawString("Slice IO Configuration", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(0, 10, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopCenter)
+        gr.DrawString("Slice IO Configuration", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(0, 10, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopCenter)
 
         Font = New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyle.Bold Or PdfSharp.Drawing.XFontStyle.Underline)
 
@@ -38,20 +38,20 @@ Partial Public Class SliceIO_Main
         ' logo and title are saved.
         If ModuleInfo.Rows.Count <> 0 Then
 
-            gr.DrawString("Your Configuration :", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(10, 70, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+            gr.DrawString("Your Configuration :", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(10, 70, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
             Dim Bg_Xinitial As Single = 10
             Dim Bg_Yinitial As Single = 100
             Dim Ecart As Single = 17.7
 
-            Dim MyStream3 As MemoryStream = New MemoryStream()
-            Dim parx3 As PdfSharp.Drawing.XImage
+            Dim SliceStream As MemoryStream = New MemoryStream()
+            Dim SliceImage As PdfSharp.Drawing.XImage
 
             If ModuleInfo.Rows.Count > 0 Then
-                PictureBoxHeader.Image.Save(MyStream3, Imaging.ImageFormat.Png)
-                parx3 = PdfSharp.Drawing.XImage.FromStream(MyStream3)
+                PictureBoxHeader.Image.Save(SliceStream, Imaging.ImageFormat.Png)
+                SliceImage = PdfSharp.Drawing.XImage.FromStream(SliceStream)
 
-                gr.DrawImage(parx3, New PdfSharp.Drawing.XRect(Bg_Xinitial, Bg_Yinitial, PictureBoxHeader.Width / 4, PictureBoxHeader.Height / 4))
+                gr.DrawImage(SliceImage, New PdfSharp.Drawing.XRect(Bg_Xinitial, Bg_Yinitial, PictureBoxHeader.Width / 4, PictureBoxHeader.Height / 4))
             End If
 
             ' grille(0) to grille(Compteur_Module - 1) must all hold images. The head picture sits
@@ -59,11 +59,11 @@ Partial Public Class SliceIO_Main
             ' so 3 slices land at 27.7, 33.1 and 38.5.
             If Compteur_Module > 0 Then
 
-                MyStream3 = New MemoryStream()
-                grille(0).Image.Save(MyStream3, Imaging.ImageFormat.Png)
-                parx3 = PdfSharp.Drawing.XImage.FromStream(MyStream3)
+                SliceStream = New MemoryStream()
+                grille(0).Image.Save(SliceStream, Imaging.ImageFormat.Png)
+                SliceImage = PdfSharp.Drawing.XImage.FromStream(SliceStream)
 
-                gr.DrawImage(parx3, New PdfSharp.Drawing.XRect(Bg_Xinitial + Ecart, Bg_Yinitial, grille(0).Width / 4, grille(0).Height / 4))
+                gr.DrawImage(SliceImage, New PdfSharp.Drawing.XRect(Bg_Xinitial + Ecart, Bg_Yinitial, grille(0).Width / 4, grille(0).Height / 4))
 
                 If Compteur_Module > 1 Then
 
@@ -71,12 +71,12 @@ Partial Public Class SliceIO_Main
 
                         Ecart += 5.4
 
-                        MyStream3 = New MemoryStream()
-                        grille(i).Image.Save(MyStream3, Imaging.ImageFormat.Png)
-                        parx3 = PdfSharp.Drawing.XImage.FromStream(MyStream3)
+                        SliceStream = New MemoryStream()
+                        grille(i).Image.Save(SliceStream, Imaging.ImageFormat.Png)
+                        SliceImage = PdfSharp.Drawing.XImage.FromStream(SliceStream)
 
                         ' Every slice is drawn at the height of grille(0).
-                        gr.DrawImage(parx3, New PdfSharp.Drawing.XRect(Bg_Xinitial + Ecart, Bg_Yinitial, grille(i).Width / 4, grille(0).Height / 4))
+                        gr.DrawImage(SliceImage, New PdfSharp.Drawing.XRect(Bg_Xinitial + Ecart, Bg_Yinitial, grille(i).Width / 4, grille(0).Height / 4))
 
                     Next
 
@@ -111,7 +111,7 @@ Partial Public Class SliceIO_Main
                 Full_length = 11.5
             End If
 
-            gr.DrawString(Full_length - 11.5 & " mm", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(Xrect, Yrect, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+            gr.DrawString(Full_length - 11.5 & " mm", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(Xrect, Yrect, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
             '########################################## LIST OF BRACKET / PRODUCT ################### 
 
@@ -121,13 +121,13 @@ Partial Public Class SliceIO_Main
 
             gr.DrawLine(Pen2, 30, 190, 530, 190)
 
-            gr.DrawString(TextString2, Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(30, 180, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+            gr.DrawString(TextString2, Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(30, 180, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
             '########################################## PRINT MODULE NUMBER / NAME ################### 
 
             Font = New PdfSharp.Drawing.XFont("Arial", 6, PdfSharp.Drawing.XFontStyle.Regular)
             Dim Module_Lenght As Single = 71.5 '11.5 (Start Bracket) + 10 (End Plate) + 50 (Bargraph)
-            Dim Caluclated_Yrect As Boolean = False
+            Dim Page_Added As Boolean = False
             Dim Yrect2 As Single = 0
             Dim Yrect_ADDpage As Single = 200
             Dim Blue_Line As Boolean = False
@@ -137,14 +137,14 @@ Partial Public Class SliceIO_Main
 
             For i As Integer = 0 To ModuleInfo.Rows.Count - 1
                 ' Rows 0 to 50 go on the first page at y 200 to 700. At row 51 one A4 page is
-                ' added and rows continue from y 20. Caluclated_Yrect limits this to a single
+                ' added and rows continue from y 20. Page_Added limits this to a single
                 ' extra page.
-                If i > 50 And Caluclated_Yrect = False Then
+                If i > 50 And Page_Added = False Then
 
-                    page1 = MyDocument.AddPage()
-                    page1.Size = PdfSharp.PageSize.A4
-                    gr = PdfSharp.Drawing.XGraphics.FromPdfPage(page1)
-                    Caluclated_Yrect = True
+                    page = MyDocument.AddPage()
+                    page.Size = PdfSharp.PageSize.A4
+                    gr = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
+                    Page_Added = True
                     Yrect_ADDpage = 10
                 End If
 
@@ -162,13 +162,13 @@ Partial Public Class SliceIO_Main
                 End If
 
                 'Number
-                gr.DrawString(i, Font, Brush_Color, New PdfSharp.Drawing.XRect(30, Yrect2, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(i, Font, Brush_Color, New PdfSharp.Drawing.XRect(30, Yrect2, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
                 'Name
-                gr.DrawString(ModuleInfo.Rows(i).Cells(1).Value, Font, Brush_Color, New PdfSharp.Drawing.XRect(113, Yrect2, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(ModuleInfo.Rows(i).Cells(1).Value, Font, Brush_Color, New PdfSharp.Drawing.XRect(113, Yrect2, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
                 'Designation                
-                gr.DrawString(ModuleInfo.Rows(i).Cells(2).Value, Font, Brush_Color, New PdfSharp.Drawing.XRect(200, Yrect2, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(ModuleInfo.Rows(i).Cells(2).Value, Font, Brush_Color, New PdfSharp.Drawing.XRect(200, Yrect2, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
                 Module_Lenght += 11.5
                 Blue_Line = Not (Blue_Line)
@@ -181,38 +181,38 @@ Partial Public Class SliceIO_Main
 
             ' Row 0 is the head module and is not counted, so a single row prints 0.
             If ModuleInfo.Rows.Count > 1 Then
-                gr.DrawString("Total of modules (Head module is not included) : " & ModuleInfo.Rows.Count - 1, Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(113, Yrect2 + 30, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString("Total of modules (Head module is not included) : " & ModuleInfo.Rows.Count - 1, Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(113, Yrect2 + 30, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
             Else
-                gr.DrawString("Total of modules : 0", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(113, Yrect2 + 30, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString("Total of modules : 0", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(113, Yrect2 + 30, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
             End If
 
-            gr.DrawString("Total Lenght (including End bracket and End plate) : " & Module_Lenght - 11.5 & " mm", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(113, Yrect2 + 40, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+            gr.DrawString("Total Lenght (including End bracket and End plate) : " & Module_Lenght - 11.5 & " mm", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(113, Yrect2 + 40, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
             ' Rows(0) exists here because of the check above. The station and cycle lines print
             ' only for an NZ2FT-BT head, matched case-insensitively.
             If ModuleInfo.Rows(0).Cells(1).Value = "NZ2FT-BT" Then
-                gr.DrawString(StationOccuped_TXT.Text, Font, PdfSharp.Drawing.XBrushes.Green, New PdfSharp.Drawing.XRect(113, Yrect2 + 50, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
-                gr.DrawString(Expended_Cycle_TXT.Text, Font, PdfSharp.Drawing.XBrushes.Green, New PdfSharp.Drawing.XRect(113, Yrect2 + 60, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(StationOccuped_TXT.Text, Font, PdfSharp.Drawing.XBrushes.Green, New PdfSharp.Drawing.XRect(113, Yrect2 + 50, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(Expended_Cycle_TXT.Text, Font, PdfSharp.Drawing.XBrushes.Green, New PdfSharp.Drawing.XRect(113, Yrect2 + 60, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
             End If
 
 
         '################################### SECOND PAGE ########################################
 
-        page1 = MyDocument.AddPage()
-        page1.Size = PdfSharp.PageSize.A4
-        gr = PdfSharp.Drawing.XGraphics.FromPdfPage(page1)
+        page = MyDocument.AddPage()
+        page.Size = PdfSharp.PageSize.A4
+        gr = PdfSharp.Drawing.XGraphics.FromPdfPage(page)
 
-        gr.DrawImage(parx, New PdfSharp.Drawing.XRect(15, 10, (My.Resources.LOGO_SolreRex.Width) / 16, (My.Resources.LOGO_SolreRex.Height) / 16))
+        gr.DrawImage(logo, New PdfSharp.Drawing.XRect(15, 10, (My.Resources.LOGO_SolreRex.Width) / 16, (My.Resources.LOGO_SolreRex.Height) / 16))
 
 
         Font = New PdfSharp.Drawing.XFont("Verdana", 20, PdfSharp.Drawing.XFontStyle.BoldItalic)
-        gr.DrawString("Slice IO Configuration", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(0, 10, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopCenter)
+        gr.DrawString("Slice IO Configuration", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(0, 10, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopCenter)
 
         '################################### FOOTER FOR SECOND PAGE ########################################
         Yrect_ADDpage = 120
 
         Font = New PdfSharp.Drawing.XFont("Verdana", 8, PdfSharp.Drawing.XFontStyle.Bold Or PdfSharp.Drawing.XFontStyle.Underline)
-        gr.DrawString("Total Of Modules :", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(10, 70, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+        gr.DrawString("Total Of Modules :", Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(10, 70, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
         Font = New PdfSharp.Drawing.XFont("Arial", 6, PdfSharp.Drawing.XFontStyle.Bold)
         TextString2 = "ARTICLE NUMBER                 PRODUCT NAME                       QUANTITY"
@@ -220,7 +220,7 @@ Partial Public Class SliceIO_Main
 
         gr.DrawLine(Pen2, 30, 110, 330, 110)
 
-        gr.DrawString(TextString2, Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(30, 100, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+        gr.DrawString(TextString2, Font, PdfSharp.Drawing.XBrushes.Black, New PdfSharp.Drawing.XRect(30, 100, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
 
         '########################################## PRINT ARTICLE NUMBER / NAME / QUANTITY ################### 
 
@@ -238,9 +238,9 @@ Partial Public Class SliceIO_Main
                 ' The second-page list starts at y 120, with 10 points per printed article.
                 Yrect2 = Yrect_ADDpage + (position * 10)
 
-                gr.DrawString(Data(i).Article_Number, Font, Brush_Color, New PdfSharp.Drawing.XRect(40, Yrect2, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
-                gr.DrawString(Data(i).Module_Name, Font, Brush_Color, New PdfSharp.Drawing.XRect(118, Yrect2, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
-                gr.DrawString(Data(i).Quantity, Font, Brush_Color, New PdfSharp.Drawing.XRect(210, Yrect2, page1.Width, page1.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(Data(i).Article_Number, Font, Brush_Color, New PdfSharp.Drawing.XRect(40, Yrect2, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(Data(i).Module_Name, Font, Brush_Color, New PdfSharp.Drawing.XRect(118, Yrect2, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
+                gr.DrawString(Data(i).Quantity, Font, Brush_Color, New PdfSharp.Drawing.XRect(210, Yrect2, page.Width, page.Height), PdfSharp.Drawing.XStringFormats.TopLeft)
                 position += 1
             End If
         Next
@@ -342,15 +342,15 @@ Erreur:
         Dim Position(4) As Position_Occupee
         Dim i As Integer
         Dim j As Integer
-        Dim CE_SIZE_SELECT As Integer
-        Dim CE_SIZE_COMPARE As Integer
-        Dim CE_SIZE_SELECT_COMP As Integer
         Dim STA_SIZE_SELECT As Integer
+        Dim CE_SIZE_COMPARE As Integer
         Dim STA_SIZE_SELECT_COMP As Integer
+        Dim CE_SIZE_SELECT As Integer
+        Dim CE_SIZE_SELECT_COMP As Integer
         ' Holds a Module_STA value, the smallest accepted so far. 897 is one above the largest
         ' entry, 896, so the first fitting cell always passes.
-        CE_SIZE_SELECT = 897
-        CE_SIZE_SELECT_COMP = 0
+        STA_SIZE_SELECT = 897
+        STA_SIZE_SELECT_COMP = 0
 
         i = 0
         j = 0
@@ -365,11 +365,11 @@ Erreur:
         ' last one appended, so Position ends up listing the tightest station fits, ties included.
         For i = 0 To 3
             For j = 0 To 3
-                If (Module_STA(i, j) >= STA_SIZE) And (Module_STA(i, j) <= CE_SIZE_SELECT) Then
-                    CE_SIZE_SELECT = Module_STA(i, j)
-                    Position(CE_SIZE_SELECT_COMP).Position_Expended_Cycle = i
-                    Position(CE_SIZE_SELECT_COMP).Position_Occuped_station = j
-                    CE_SIZE_SELECT_COMP = CE_SIZE_SELECT_COMP + 1
+                If (Module_STA(i, j) >= STA_SIZE) And (Module_STA(i, j) <= STA_SIZE_SELECT) Then
+                    STA_SIZE_SELECT = Module_STA(i, j)
+                    Position(STA_SIZE_SELECT_COMP).Position_Expended_Cycle = i
+                    Position(STA_SIZE_SELECT_COMP).Position_Occuped_station = j
+                    STA_SIZE_SELECT_COMP = STA_SIZE_SELECT_COMP + 1
                 End If
             Next
         Next
@@ -379,10 +379,10 @@ Erreur:
         CE_SIZE_COMPARE = 128
         Dim IC As Integer
         Dim CE_Request_Found As Boolean
-        Dim Occupied_Sta As Integer
         Dim Expended_Cyle As Integer
+        Dim Occupied_Sta As Integer
 
-        For IC = 0 To CE_SIZE_SELECT_COMP - 1
+        For IC = 0 To STA_SIZE_SELECT_COMP - 1
             ' CE_Request_Found starts False by default. It turns True when at least one
             ' station-fitting candidate also covers CE_SIZE.
             If (Module_CE(Position(IC).Position_Expended_Cycle, Position(IC).Position_Occuped_station) >= CE_SIZE) Then
@@ -390,15 +390,15 @@ Erreur:
             End If
         Next
         If CE_Request_Found = True Then
-            For IC = 0 To CE_SIZE_SELECT_COMP - 1
+            For IC = 0 To STA_SIZE_SELECT_COMP - 1
                 ' Picks the smallest covering RWr/RWw value. Because the test is <=, the candidate
                 ' found later wins a tie.
                 If (Module_CE(Position(IC).Position_Expended_Cycle, Position(IC).Position_Occuped_station) >= CE_SIZE) And (Module_CE(Position(IC).Position_Expended_Cycle, Position(IC).Position_Occuped_station) <= CE_SIZE_COMPARE) Then
                     CE_SIZE_COMPARE = Module_CE(Position(IC).Position_Expended_Cycle, Position(IC).Position_Occuped_station)
-                    ' Occupied_Sta takes the row and Expended_Cyle the column. The Select Cases
+                    ' Expended_Cyle takes the row and Occupied_Sta the column. The Select Cases
                     ' and label texts below rely on this pairing.
-                    Occupied_Sta = Position(IC).Position_Expended_Cycle
-                    Expended_Cyle = Position(IC).Position_Occuped_station
+                    Expended_Cyle = Position(IC).Position_Expended_Cycle
+                    Occupied_Sta = Position(IC).Position_Occuped_station
                 End If
             Next
 
@@ -408,29 +408,29 @@ Erreur:
             ' No station-fitting candidate covers CE_SIZE, so the search starts from the RWr/RWw
             ' side. It keeps the first tightest fit whose station capacity is also enough.
             ' Position is overwritten from index 0.
-            STA_SIZE_SELECT = 128
-            STA_SIZE_SELECT_COMP = 0
+            CE_SIZE_SELECT = 128
+            CE_SIZE_SELECT_COMP = 0
 
             i = 0
             j = 0
 
             For i = 0 To 3
                 For j = 0 To 3
-                    If (Module_CE(i, j) >= CE_SIZE) And (Module_CE(i, j) <= STA_SIZE_SELECT) Then
-                        STA_SIZE_SELECT = Module_CE(i, j)
-                        Position(STA_SIZE_SELECT_COMP).Position_Expended_Cycle = i
-                        Position(STA_SIZE_SELECT_COMP).Position_Occuped_station = j
-                        STA_SIZE_SELECT_COMP = STA_SIZE_SELECT_COMP + 1
+                    If (Module_CE(i, j) >= CE_SIZE) And (Module_CE(i, j) <= CE_SIZE_SELECT) Then
+                        CE_SIZE_SELECT = Module_CE(i, j)
+                        Position(CE_SIZE_SELECT_COMP).Position_Expended_Cycle = i
+                        Position(CE_SIZE_SELECT_COMP).Position_Occuped_station = j
+                        CE_SIZE_SELECT_COMP = CE_SIZE_SELECT_COMP + 1
                     End If
                 Next
             Next
 
             ' If nothing passes, for example CE_SIZE above 128, both indices keep 0. Unless a
             ' total exceeds its maximum, the labels then report Single and 1 Occupied.
-            For IC = 0 To STA_SIZE_SELECT_COMP - 1
+            For IC = 0 To CE_SIZE_SELECT_COMP - 1
                 If (Module_CE(Position(IC).Position_Expended_Cycle, Position(IC).Position_Occuped_station) >= CE_SIZE) And (Module_STA(Position(IC).Position_Expended_Cycle, Position(IC).Position_Occuped_station) >= STA_SIZE) Then
-                    Occupied_Sta = Position(IC).Position_Expended_Cycle
-                    Expended_Cyle = Position(IC).Position_Occuped_station
+                    Expended_Cyle = Position(IC).Position_Expended_Cycle
+                    Occupied_Sta = Position(IC).Position_Occuped_station
                     Exit For
                 End If
             Next
@@ -438,55 +438,55 @@ Erreur:
 
         End If
 
-        Dim STA_SELECT As String
         Dim CE_SELECT As String
+        Dim STA_SELECT As String
 
-        STA_SELECT = ""
         CE_SELECT = ""
+        STA_SELECT = ""
 
         ' A total above its maximum discards the table choice, and both labels read Error.
         If ((BT_Memory_Size_Rx_Total <= BT_Memory_MAX_Size_Rx_Total) And (BT_Memory_Size_Ry_Total <= BT_Memory_MAX_Size_Ry_Total) And (BT_Memory_Size_RWr_Total <= BT_Memory_MAX_Size_RWr_Total) And (BT_Memory_Size_RWw_Total <= BT_Memory_MAX_Size_RWw_Total)) Then
 
-            Select Case Occupied_Sta
-                Case 0
-                    STA_SELECT = "Single"
-                Case 1
-                    STA_SELECT = "Double"
-                Case 2
-                    STA_SELECT = "Quadruple"
-                Case 3
-                    STA_SELECT = "Octuple"
-                Case Else
-                    STA_SELECT = "Error"
-            End Select
-
             Select Case Expended_Cyle
                 Case 0
-                    CE_SELECT = "1 Occupied"
+                    CE_SELECT = "Single"
                 Case 1
-                    CE_SELECT = "2 Occupied"
+                    CE_SELECT = "Double"
                 Case 2
-                    CE_SELECT = "3 Occupied"
+                    CE_SELECT = "Quadruple"
                 Case 3
-                    CE_SELECT = "4 Occupied"
+                    CE_SELECT = "Octuple"
                 Case Else
                     CE_SELECT = "Error"
             End Select
 
+            Select Case Occupied_Sta
+                Case 0
+                    STA_SELECT = "1 Occupied"
+                Case 1
+                    STA_SELECT = "2 Occupied"
+                Case 2
+                    STA_SELECT = "3 Occupied"
+                Case 3
+                    STA_SELECT = "4 Occupied"
+                Case Else
+                    STA_SELECT = "Error"
+            End Select
 
-            ' CE_SELECT comes from the column and goes to the station label; STA_SELECT comes from
+
+            ' STA_SELECT comes from the column and goes to the station label; CE_SELECT comes from
             ' the row and goes to the cycle label. The bracketed figures are the chosen cell's
             ' capacities, e.g. 64 and 16.
-            StationOccuped_TXT.Text = "STA Occupied : " & CE_SELECT & " (Total Rx/Ry= " & Module_STA(Occupied_Sta, Expended_Cyle) & ")"
-            Expended_Cycle_TXT.Text = "Expended Cycle : " & STA_SELECT & " (Total RWw/RWr= " & Module_CE(Occupied_Sta, Expended_Cyle) & ")"
+            StationOccuped_TXT.Text = "STA Occupied : " & STA_SELECT & " (Total Rx/Ry= " & Module_STA(Expended_Cyle, Occupied_Sta) & ")"
+            Expended_Cycle_TXT.Text = "Expended Cycle : " & CE_SELECT & " (Total RWw/RWr= " & Module_CE(Expended_Cyle, Occupied_Sta) & ")"
 
             Exit Sub
         Else
 
-            STA_SELECT = "Error"
             CE_SELECT = "Error"
-            StationOccuped_TXT.Text = "STA Occupied : " & CE_SELECT
-            Expended_Cycle_TXT.Text = "Expended Cycle : " & STA_SELECT
+            STA_SELECT = "Error"
+            StationOccuped_TXT.Text = "STA Occupied : " & STA_SELECT
+            Expended_Cycle_TXT.Text = "Expended Cycle : " & CE_SELECT
 
 
             Exit Sub

@@ -20,7 +20,7 @@ Partial Public Class SliceIO_Main
         Dim k As Integer
         Dim j As Integer
         Dim continuer As Integer
-        Dim count As Boolean
+        Dim PowerModuleFound As Boolean
         Dim zoneInput As Integer
         Dim output As Integer
         continuer = 0
@@ -30,21 +30,21 @@ Partial Public Class SliceIO_Main
         m = 2
         zoneInput = 0
         output = 0
-        count = False
+        PowerModuleFound = False
         If DataGrid_Conso.Rows.Count > 0 Then
             For z = NbLine - 1 To 0 Step -1
                 DataGrid_Conso.Rows.Remove(DataGrid_Conso.Rows(z))
             Next
-            If count = False Then
+            If PowerModuleFound = False Then
                 For z = 0 To ModuleInfo.Rows.Count - 1 Step 1
                     ' Option Compare Text makes these name comparisons case-insensitive. Zone 1
-                    ' takes every row before the first power module; count stays True after that
+                    ' takes every row before the first power module; PowerModuleFound stays True after that
                     ' module, so no later row is added.
-                    If ModuleInfo.Rows(z).Cells(1).Value <> "NZ2FTPDI" And ModuleInfo.Rows(z).Cells(1).Value <> "NZ2FTPDO" And count = False Then
+                    If ModuleInfo.Rows(z).Cells(1).Value <> "NZ2FTPDI" And ModuleInfo.Rows(z).Cells(1).Value <> "NZ2FTPDO" And PowerModuleFound = False Then
                         zoneInput = zoneInput + ModuleInfo.Rows(z).Cells(3).Value
                         output = output + ModuleInfo.Rows(z).Cells(4).Value
                     Else
-                        count = True
+                        PowerModuleFound = True
                     End If
                 Next
             End If

@@ -84,7 +84,7 @@ Public Class ConfigurationFileTests
     <Fact>
     Sub ManualWithoutItsFileWarns()
         Dim main = StartMainWindow()
-        Dim said = Answer(Sub() Click(main, "ToolStripMenuItem1_Click"))
+        Dim said = Answer(Sub() Click(main, "ManualToolStripMenuItem_Click"))
         Assert.StartsWith("File Is Missing: File named <NZ2FT_Slice.pdf> is not found !!", said.Single())
     End Sub
 End Class
