@@ -11,42 +11,42 @@ Partial Public Class SliceIO_Main
         ' The export menu item starts disabled, and this method never enables it.
         ExportCCLinkToGXWork3ToolStripMenuItem.Enabled = False
         'INITIALISE LES MODULES DISPONIBLES
-        ListView1.Items(0).Text = "NZ2FT-PBV" + Chr(13) + Chr(10) + "(PROFIBUS)"
-        ' Chr(13) + Chr(10) is a carriage return and line feed, so each label shows the module
+        ListView1.Items(0).Text = "NZ2FT-PBV" + vbCrLf + "(PROFIBUS)"
+        ' vbCrLf is a carriage return and line feed, so each label shows the module
         ' name on its first line and the network or description below. Indices 0 to 5 are the head
         ' modules and 6 to 28 the I/O modules, in the order of the index table further down. The
         ' list must already hold at least 29 items, or Items(n) throws
         ' ArgumentOutOfRangeException.
-        ListView1.Items(1).Text = "NZ2FT-MT" + Chr(13) + Chr(10) + "(MODBUS/TCP)"
-        ListView1.Items(2).Text = "NZ2FT-EIP" + Chr(13) + Chr(10) + "(ETHERNET IP)"
-        ListView1.Items(3).Text = "NZ2FT-GN" + Chr(13) + Chr(10) + "(CCLINK TSN)"
-        ListView1.Items(4).Text = "NZ2FT-PN" + Chr(13) + Chr(10) + "(PROFINET)"
-        ListView1.Items(5).Text = "NZ2FT-BT" + Chr(13) + Chr(10) + "(CCLINK V1.11/V2.0)"
-        ListView1.Items(6).Text = "NZ2FTS4-4DE" + Chr(13) + Chr(10) + "(4 Digital Inputs Source)"
-        ListView1.Items(7).Text = "NZ2FTS3-8DE" + Chr(13) + Chr(10) + "(8 Digital Inputs Source)"
-        ListView1.Items(8).Text = "NZ2FTS1-16DE" + Chr(13) + Chr(10) + "(16 Digital Inputs Source)"
-        ListView1.Items(9).Text = "NZ2FTS4-4TE" + Chr(13) + Chr(10) + "(4 Digital Outputs Source)"
-        ListView1.Items(10).Text = "NZ2FTS2-8TE" + Chr(13) + Chr(10) + "(8 Digital Outputs Source)"
+        ListView1.Items(1).Text = "NZ2FT-MT" + vbCrLf + "(MODBUS/TCP)"
+        ListView1.Items(2).Text = "NZ2FT-EIP" + vbCrLf + "(ETHERNET IP)"
+        ListView1.Items(3).Text = "NZ2FT-GN" + vbCrLf + "(CCLINK TSN)"
+        ListView1.Items(4).Text = "NZ2FT-PN" + vbCrLf + "(PROFINET)"
+        ListView1.Items(5).Text = "NZ2FT-BT" + vbCrLf + "(CCLINK V1.11/V2.0)"
+        ListView1.Items(6).Text = "NZ2FTS4-4DE" + vbCrLf + "(4 Digital Inputs Source)"
+        ListView1.Items(7).Text = "NZ2FTS3-8DE" + vbCrLf + "(8 Digital Inputs Source)"
+        ListView1.Items(8).Text = "NZ2FTS1-16DE" + vbCrLf + "(16 Digital Inputs Source)"
+        ListView1.Items(9).Text = "NZ2FTS4-4TE" + vbCrLf + "(4 Digital Outputs Source)"
+        ListView1.Items(10).Text = "NZ2FTS2-8TE" + vbCrLf + "(8 Digital Outputs Source)"
         ' This label has one more line break than the others and puts "Outputs Source)" on a third
         ' line.
-        ListView1.Items(11).Text = "NZ2FTS1-16TE" + Chr(13) + Chr(10) + "(16 Digital " + Chr(13) + Chr(10) + "Outputs Source)"
-        ListView1.Items(12).Text = "NZ2FTS-60AD4" + Chr(13) + Chr(10) + "(4ch analog input module)"
-        ListView1.Items(13).Text = "NZ2FTS-60DA4" + Chr(13) + Chr(10) + "(4ch analog output module)"
-        ListView1.Items(14).Text = "NZ2FTS-60RD4" + Chr(13) + Chr(10) + "(4ch analog temperature input module RTD)"
-        ListView1.Items(15).Text = "NZ2FTS-D62P2" + Chr(13) + Chr(10) + "(2ch counter input module)"
-        ListView1.Items(16).Text = "NZ2FTS-D66D1" + Chr(13) + Chr(10) + "(1ch absolute encoder module)"
-        ListView1.Items(17).Text = "NZ2FTPDI" + Chr(13) + Chr(10) + "(Extension power supply input module)"
-        ListView1.Items(18).Text = "NZ2FTPDO" + Chr(13) + Chr(10) + "(Extension power supply output module)"
-        ListView1.Items(19).Text = "NZ2FTS2-4A" + Chr(13) + Chr(10) + "(4 input  110 to 230VAC)"
-        ListView1.Items(20).Text = "NZ2FTS4-4D" + Chr(13) + Chr(10) + "(4 Digital Inputs Sink)"
-        ListView1.Items(21).Text = "NZ2FTS3-8D" + Chr(13) + Chr(10) + "(8 Digital Inputs Sink)"
-        ListView1.Items(22).Text = "NZ2FTS1-16D" + Chr(13) + Chr(10) + "(16 Digital Inputs Sink)"
-        ListView1.Items(23).Text = "NZ2FTS4-4T" + Chr(13) + Chr(10) + "(4 Digital Outputs Sink)"
-        ListView1.Items(24).Text = "NZ2FTS2-8T" + Chr(13) + Chr(10) + "(8 Digital Outputs Sink)"
-        ListView1.Items(25).Text = "NZ2FTS1-16T" + Chr(13) + Chr(10) + "(16 Digital Outputs Sink)"
-        ListView1.Items(26).Text = "NZ2FTS3-4R" + Chr(13) + Chr(10) + "(4 Contact/Relay outputs)"
-        ListView1.Items(27).Text = "NZ2FTS-60TD4" + Chr(13) + Chr(10) + "(4ch analog temperature input module (Thermocouple)"
-        ListView1.Items(28).Text = "NZ2FT-C24" + Chr(13) + Chr(10) + "(Serial Communication Module  1xRs232 1xRS422/RS485)"
+        ListView1.Items(11).Text = "NZ2FTS1-16TE" + vbCrLf + "(16 Digital " + vbCrLf + "Outputs Source)"
+        ListView1.Items(12).Text = "NZ2FTS-60AD4" + vbCrLf + "(4ch analog input module)"
+        ListView1.Items(13).Text = "NZ2FTS-60DA4" + vbCrLf + "(4ch analog output module)"
+        ListView1.Items(14).Text = "NZ2FTS-60RD4" + vbCrLf + "(4ch analog temperature input module RTD)"
+        ListView1.Items(15).Text = "NZ2FTS-D62P2" + vbCrLf + "(2ch counter input module)"
+        ListView1.Items(16).Text = "NZ2FTS-D66D1" + vbCrLf + "(1ch absolute encoder module)"
+        ListView1.Items(17).Text = "NZ2FTPDI" + vbCrLf + "(Extension power supply input module)"
+        ListView1.Items(18).Text = "NZ2FTPDO" + vbCrLf + "(Extension power supply output module)"
+        ListView1.Items(19).Text = "NZ2FTS2-4A" + vbCrLf + "(4 input  110 to 230VAC)"
+        ListView1.Items(20).Text = "NZ2FTS4-4D" + vbCrLf + "(4 Digital Inputs Sink)"
+        ListView1.Items(21).Text = "NZ2FTS3-8D" + vbCrLf + "(8 Digital Inputs Sink)"
+        ListView1.Items(22).Text = "NZ2FTS1-16D" + vbCrLf + "(16 Digital Inputs Sink)"
+        ListView1.Items(23).Text = "NZ2FTS4-4T" + vbCrLf + "(4 Digital Outputs Sink)"
+        ListView1.Items(24).Text = "NZ2FTS2-8T" + vbCrLf + "(8 Digital Outputs Sink)"
+        ListView1.Items(25).Text = "NZ2FTS1-16T" + vbCrLf + "(16 Digital Outputs Sink)"
+        ListView1.Items(26).Text = "NZ2FTS3-4R" + vbCrLf + "(4 Contact/Relay outputs)"
+        ListView1.Items(27).Text = "NZ2FTS-60TD4" + vbCrLf + "(4ch analog temperature input module (Thermocouple)"
+        ListView1.Items(28).Text = "NZ2FT-C24" + vbCrLf + "(Serial Communication Module  1xRs232 1xRS422/RS485)"
         'FIN DE L' INITIALISATION DES INFO
 
         'INIT DES VARIABLES A ZERO/RIEN
