@@ -1,9 +1,6 @@
 Option Compare Text
 Imports System.Data.OleDb
 Imports System.Data.SqlTypes
-Imports SliceIO.SliceBD
-Imports ExcelDataReader
-Imports IWshRuntimeLibrary
 Imports PdfSharp
 Imports PdfSharp.Drawing
 Imports PdfSharp.Pdf

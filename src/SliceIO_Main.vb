@@ -1,4 +1,3 @@
-Imports SliceIO.SliceIO_Module
 Imports System.ComponentModel
 Imports System.Windows.Forms.DataGridViewColumnSortMode
 Imports System.Xml.Serialization
