@@ -9,7 +9,7 @@ Partial Public Class RefreshDataExport
     ''' clipboard. Start address text that is empty or not hex makes CInt throw, and nothing here
     ''' catches it.
     ''' </summary>
-    Private Function CopyPast() As String
+    Private Sub CopyPast()
         'Initialise les variable
         If SliceIO_Main.Memory_Size_Rx = 0 Then
             ' A size of zero stays zero instead of becoming -1. Any other size becomes its last
@@ -110,7 +110,7 @@ Partial Public Class RefreshDataExport
         LineRWr + vbCrLf +
         LineRWw
         My.Computer.Clipboard.SetText(CopyPastText)
-    End Function
+    End Sub
 
     Private Sub BP_CopyPast_Click(sender As Object, e As EventArgs) Handles BP_CopyPast.Click
         CopyPast()
