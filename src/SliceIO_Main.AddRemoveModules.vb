@@ -578,8 +578,6 @@ Partial Public Class SliceIO_Main
         hWriter.WriteLine()
         hWriter.WriteLine("ARTICLE NUMBER" & ";" & "DESIGNATION" & ";" & "QUANTITY")
 
-        ReDim data_product(ModuleInfo.Rows.Count)
-
         data_product = ListeOfData()
 
         ' Reads data_product from 0 to Rows.Count - 1, so ListeOfData must return at least that

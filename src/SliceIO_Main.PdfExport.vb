@@ -226,7 +226,6 @@ Partial Public Class SliceIO_Main
 
         Font = New PdfSharp.Drawing.XFont("Arial", 6, PdfSharp.Drawing.XFontStyle.Regular)
         Dim Data() As Product_Information
-        ReDim Data(ModuleInfo.Rows.Count)
         Dim position As Integer = 0
         Data = ListeOfData()
         Brush_Color = PdfSharp.Drawing.XBrushes.Black
@@ -352,9 +351,6 @@ Erreur:
         STA_SIZE_SELECT = 897
         STA_SIZE_SELECT_COMP = 0
 
-        i = 0
-        j = 0
-
         Dim p As Integer
 
         For p = 0 To 3
@@ -411,9 +407,6 @@ Erreur:
             CE_SIZE_SELECT = 128
             CE_SIZE_SELECT_COMP = 0
 
-            i = 0
-            j = 0
-
             For i = 0 To 3
                 For j = 0 To 3
                     If (Module_CE(i, j) >= CE_SIZE) And (Module_CE(i, j) <= CE_SIZE_SELECT) Then
@@ -440,9 +433,6 @@ Erreur:
 
         Dim CE_SELECT As String
         Dim STA_SELECT As String
-
-        CE_SELECT = ""
-        STA_SELECT = ""
 
         ' A total above its maximum discards the table choice, and both labels read Error.
         If ((BT_Memory_Size_Rx_Total <= BT_Memory_MAX_Size_Rx_Total) And (BT_Memory_Size_Ry_Total <= BT_Memory_MAX_Size_Ry_Total) And (BT_Memory_Size_RWr_Total <= BT_Memory_MAX_Size_RWr_Total) And (BT_Memory_Size_RWw_Total <= BT_Memory_MAX_Size_RWw_Total)) Then
