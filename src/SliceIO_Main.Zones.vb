@@ -38,8 +38,8 @@ Partial Public Class SliceIO_Main
             If PowerModuleFound = False Then
                 For z = 0 To ModuleInfo.Rows.Count - 1 Step 1
                     ' Option Compare Text makes these name comparisons case-insensitive. Zone 1
-                    ' takes every row before the first power module; PowerModuleFound stays True after that
-                    ' module, so no later row is added.
+                    ' takes every row before the first power module; PowerModuleFound stays True after
+                    ' that module, so no later row is added.
                     If ModuleInfo.Rows(z).Cells(1).Value <> "NZ2FTPDI" And ModuleInfo.Rows(z).Cells(1).Value <> "NZ2FTPDO" And PowerModuleFound = False Then
                         zoneInput = zoneInput + ModuleInfo.Rows(z).Cells(3).Value
                         output = output + ModuleInfo.Rows(z).Cells(4).Value
